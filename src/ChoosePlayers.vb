@@ -50,7 +50,7 @@ Public Class ChoosePlayers
         PlayerSequence(1).MyTypeOfPlayer = cmb_yellow.Text
 
 
-        Me.Hide()
+        Me.Close()
 
     End Sub
 

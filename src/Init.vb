@@ -14,6 +14,13 @@ Module Init
         Dim myColor As String '' Gold of Silver
     End Structure
     Public PlayerSequence(1) As PlayerSequenceRecord
+    ''' <summary>
+    ''' Index of each side in PlayerSequence, in the order Initplayers fills it.
+    ''' </summary>
+    Public Enum Player
+        Gold = 0
+        Silver = 1
+    End Enum
     Public Const HumanOpponent = "Human Opponent"
     Public Const ComputerOpponent = "Computer Opponent"
     Public Structure Pawnrecord

@@ -383,7 +383,7 @@ Partial Public Class MainFrm
     Private Sub NewGameToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles NewGameToolStripMenuItem.Click
         ' if a game is running we ask for confirmation of game stop
         If GameStage = "Running" Then
-            Dim Response As MsgBoxResult = MsgBox("Realy stop current game and reset board?", MsgBoxStyle.Question + MsgBoxStyle.YesNo, caption:="Game interrupted by user")
+            Dim Response As MsgBoxResult = MsgBox("Realy stop current game and reset board?", MsgBoxStyle.Question + MsgBoxStyle.YesNo, Title:="Game interrupted by user")
 
             If Response = MsgBoxResult.Yes Then
                 ChoosePlayers.ShowDialog()
@@ -430,7 +430,7 @@ Partial Public Class MainFrm
     Private Sub ToolStripMenuItem4_Click(sender As Object, e As EventArgs) Handles ToolStripMenuItem4.Click
         ' Saving needs GameStage to be exactly "Running". Every other stage only shows the notice.
         If GameStage <> "Running" Then
-            MsgBox("One can only save running Games.", MsgBoxStyle.Information, caption:="Alquerque says:")
+            MsgBox("One can only save running Games.", MsgBoxStyle.Information, Title:="Alquerque says:")
         Else
             SaveGame.ShowDialog()
             ' Cancelling the save dialog only clears the shared flag. The game keeps running
@@ -446,7 +446,7 @@ Partial Public Class MainFrm
 
         ' if a game is running we ask for confirmation of game stop
         If GameStage = "Running" Then
-            Dim Response As MsgBoxResult = MsgBox("Realy stop current game and restore a previous game?", MsgBoxStyle.Question + MsgBoxStyle.YesNo, caption:="Game interrupted by user")
+            Dim Response As MsgBoxResult = MsgBox("Realy stop current game and restore a previous game?", MsgBoxStyle.Question + MsgBoxStyle.YesNo, Title:="Game interrupted by user")
 
             Select Case Response
                 ' A YesNo box cannot return Cancel. No returns here, and Yes falls through Case
@@ -504,7 +504,7 @@ Partial Public Class MainFrm
 
         ' if a game is running we ask for confirmation of game stop
         If GameStage = "Running" Then
-            Dim Response As MsgBoxResult = MsgBox(" Please confirm to Stop and Exit this game.", MsgBoxStyle.OkCancel + MsgBoxStyle.Question, caption:="Surakarta asks:")
+            Dim Response As MsgBoxResult = MsgBox(" Please confirm to Stop and Exit this game.", MsgBoxStyle.OkCancel + MsgBoxStyle.Question, Title:="Surakarta asks:")
 
             ' An OkCancel box returns only Ok or Cancel, so Ok is the confirmation. Cancel, or
             ' closing the box, leaves the game running.
