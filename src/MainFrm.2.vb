@@ -27,6 +27,8 @@ Partial Public Class MainFrm
         InitPawns()
         InitGoldVelden()
         InitSilverVelden()
+        ' Makes the tables of the saved games where Tablan.db lacks them.
+        ExecuteSQL(File.ReadAllText(Path.Combine(My.Application.Info.DirectoryPath, "Tablan.sql")))
         ' Only the exact string "0" turns the rule off. Any other value turns it on and shows the
         ' lit lamp.
         If My.Settings.Rule8 = "0" Then

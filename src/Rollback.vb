@@ -423,88 +423,12 @@ Public Class Rollback
     End Sub
     Private Sub MakeRestorePoint(ByRef RestorePointOK As Boolean, ByRef ErrorMsg As String)
 
-        Dim GameMetaDataStoredSuccess As Boolean = False
-
         Me.Cursor = Cursors.AppStarting
 
-        ' One sequence value is taken first and shared by every step, so all rows of this restore
-        ' point carry the same ID.
-        Dim GME_ID As Integer = GME_SEQ1_NEXTVAL()
-        Dim ErrorReport As Boolean = False
-
-        Meld("Step1: Save Meta Game Data")
-
-        GameMetaDataStoredSuccess = WriteToSaveGames(GME_ID, Txt_Description.Text)
-
-        If GameMetaDataStoredSuccess = True Then
-            Meld("Step 1 complete")
-        Else
-            ErrorReport = True
-            Me.Cursor = Cursors.Default
-            ErrorMsg = "Could not save Meta Game Data"
-            Meld("Cannot continue save without correctly Stored Meta Game data.")
-            ' A failure in step 1 returns at once. Failures in later steps do not stop the
-            ' remaining steps. ErrorMsg keeps only the last failure, and RestorePointOK stays
-            ' False.
-            Exit Sub
-        End If
-
-        Meld("Step2: Saving Player Information")
-        If WritePlayer(GME_ID) = True Then
-            Meld("Step 2 complete")
-        Else
-            Me.Cursor = Cursors.Default
-            ErrorReport = True
-            ErrorMsg = "Could not save Player Information"
-            Meld("")
-        End If
-
-        Meld("Step3: Saving Pawn Information")
-
-        If WritePawns(GME_ID) = True Then
-            Meld("Step 3 complete")
-        Else
-            Me.Cursor = Cursors.Default
-            ErrorReport = True
-            ErrorMsg = "Could not save Pawn Information"
-            Meld("")
-        End If
-
-        ' Steps 4 and 5 are skipped when their lists are Nothing, and that does not count as a
-        ' failure.
-        If MoveHistory IsNot Nothing Then
-
-            Meld("Step 4: Saving Moves History")
-            If WriteMovesHistory(GME_ID) = True Then
-                Meld("Step 4 complete")
-            Else
-                Me.Cursor = Cursors.Default
-                ErrorReport = True
-                ErrorMsg = "Could not save Moves History"
-                Meld("")
-            End If
-        End If
-
-        If KilledPawns IsNot Nothing Then
-
-            Meld("Step 5: Saving Removed Pawns Information")
-            If WriteKilledPawns(GME_ID) = True Then
-                Meld("Step 5 complete")
-            Else
-                Me.Cursor = Cursors.Default
-                ErrorReport = True
-                ErrorMsg = "Could not save Removed Pawns Information"
-                Meld("")
-            End If
-        End If
-
-        If ErrorReport = True Then
-            Me.Cursor = Cursors.Default
-            doRollBack()
-            Exit Sub
-        End If
-        Meld("Restorepoint succesfully made with ID " & GME_ID.ToString & ".")
-        RestorePointOK = True
+        ' The restore point is saved as a game whose ID SaveGame holds, so that doRollBack removes
+        ' this restore point when a step fails.
+        SaveGame.txt_game_id.Text = GME_SEQ1_NEXTVAL().ToString
+        RestorePointOK = SaveGame.WriteGame(Txt_Description.Text, AddressOf Meld, ErrorMsg)
 
         Me.Cursor = Cursors.Default
 

@@ -6,10 +6,11 @@ Imports System.ComponentModel
 Module SQL
 
     ''' <summary>
-    ''' Fills the restore list with every saved game, newest ID first, then selects the top row and
-    ''' copies its values into the detail fields and the restore button.
+    ''' Fills the restore list, or the list lv given, with every saved game, newest ID first. The
+    ''' restore list then selects the top row and copies its values into the detail fields and the
+    ''' restore button.
     ''' </summary>
-    Public Sub Vul_lv()
+    Public Sub Vul_lv(Optional ByVal lv As ListView = Nothing)
         Dim SqlCmd As String
         Dim Gameid As String
         Dim Timestamp As String
@@ -22,9 +23,11 @@ Module SQL
             " order by id DESC"
 
 
+        Dim ForRestore As Boolean = lv Is Nothing
+        If ForRestore Then lv = Restoregame.lv
         Try
             ' Clearing first keeps repeated calls from adding the same games twice.
-            Restoregame.lv.Items.Clear()
+            lv.Items.Clear()
             If Connect.State = ConnectionState.Closed Then Connect.Open()
             With Connect.CreateCommand
                 .CommandText = SqlCmd
@@ -41,12 +44,12 @@ Module SQL
                         .SubItems.Add(Timestamp)
                         .SubItems.Add(TXT_INFO)
                     End With
-                    Restoregame.lv.Items.Add(lv_item)
+                    lv.Items.Add(lv_item)
                 Loop
             End With
 
             ' With no saved games, the detail fields and the restore button are left as they were.
-            If Restoregame.lv.Items.Count >= 1 Then
+            If ForRestore AndAlso lv.Items.Count >= 1 Then
                 Dim TMPlvi As New ListViewItem
                 With Restoregame.lv
                     .Items(0).Selected = True
@@ -97,7 +100,10 @@ Module SQL
 
     End Function
 
-    Public Function RemoveSaveGame(ByVal SQLCmd As String) As Boolean
+    ''' <summary>
+    ''' Runs one delete. The value ID is bound to @ID in SQLCmd.
+    ''' </summary>
+    Public Function RemoveSaveGame(ByVal SQLCmd As String, Optional ByVal ID As Integer = -1) As Boolean
 
         RemoveSaveGame = False
 
@@ -110,6 +116,7 @@ Module SQL
             Dim MyCommand As SQLiteCommand
             MyCommand = Connect.CreateCommand
             MyCommand.CommandText = SQLCmd
+            MyCommand.Parameters.AddWithValue("@ID", ID)
             MyCommand.ExecuteNonQuery()
             MyCommand.Dispose()
 
