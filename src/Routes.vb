@@ -1,0 +1,6 @@
+''' <summary>
+''' Shows the routes picture. It opens modeless, beside the board.
+''' </summary>
+Public Class Routes
+
+End Class
