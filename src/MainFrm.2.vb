@@ -28,7 +28,7 @@ Partial Public Class MainFrm
         InitGoldVelden()
         InitSilverVelden()
         ' Makes the tables of the saved games where Tablan.db lacks them.
-        ExecuteSQL(File.ReadAllText(Path.Combine(My.Application.Info.DirectoryPath, "Tablan.sql")))
+        ExecuteSQL(File.ReadAllText(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "Tablan.sql")))
         ' Only the exact string "0" turns the rule off. Any other value turns it on and shows the
         ' lit lamp.
         If My.Settings.Rule8 = "0" Then
