@@ -1415,6 +1415,29 @@ NextOccurrence:
         End If
     End Sub
     ''' <summary>
+    ''' Resets both move counters and labels, then replays every record of MoveHistory. Later
+    ''' records overwrite earlier ones, so each colour shows the number and squares of its own
+    ''' latest move, also when one side moved several times in a row.
+    ''' </summary>
+    Sub RebuildMoveCounts()
+        SilverMoveCount = 0
+        GoldMoveCount = 0
+        MainFrm.silver_moves.Text = ""
+        MainFrm.gold_moves.Text = ""
+        If MoveHistory Is Nothing Then Exit Sub
+        For Each Move As MoveHistoryRecord In MoveHistory
+            Select Case PlayerSequence(Move.PlayerInx).myColor
+                Case "Silver"
+                    SilverMoveCount = Move.MoveNumber
+                    MainFrm.silver_moves.Text = "Move " & SilverMoveCount & " - " & Right(Move.Source.Name, 2) & " to " & Right(Move.Destination.Name, 2)
+                Case "Gold"
+                    GoldMoveCount = Move.MoveNumber
+                    MainFrm.gold_moves.Text = "Move " & GoldMoveCount & " - " & Right(Move.Source.Name, 2) & " to " & Right(Move.Destination.Name, 2)
+            End Select
+        Next
+    End Sub
+
+    ''' <summary>
     ''' Finds the highest home cell that is vacant or held by the opponent, skipping untagged cells.
     ''' The destination is ideal when it lies 1, 2, 4, 6, 8 or 12 below that cell. With free cell 44
     ''' the ideal destinations are 43, 42, 40, 38, 36 and 32.

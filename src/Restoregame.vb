@@ -196,43 +196,12 @@ Public Class Restoregame
         If MoveHistory Is Nothing = True Then
             MoveHistoryInx = -1
             KilledPawnInx = -1
-            SilverMoveCount = 0
-            GoldMoveCount = 0
+            ' Step 6 is skipped below, so the struck pawns of the game before are dropped here.
+            KilledPawns = Nothing
         Else
-            ' A single move replays only that move. Two or more replay the last two, so each
-            ' colour's label shows its own latest move.
             MoveHistoryInx = MoveHistory.Length - 1
-            Dim temp As Integer = -1
-            If MoveHistory.Length = 1 Then
-                temp = 1
-            ElseIf MoveHistory.Length >= 1 Then
-                temp = 2
-            End If
-            ' An empty array leaves temp at -1, so this branch resets the counters and sets
-            ' MoveHistory to Nothing, which also skips step 6.
-            If temp <> -1 Then
-                ' Later entries overwrite earlier ones, so each colour keeps the move number of
-                ' its most recent move. Right(...,2) keeps the last two characters of the square
-                ' names.
-                For counter As Integer = MoveHistory.Length - temp To MoveHistory.Length - 1
-                    Select Case PlayerSequence(MoveHistory(counter).PlayerInx).myColor
-                        Case "Silver"
-                            SilverMoveCount = MoveHistory(counter).MoveNumber
-                            MainFrm.silver_moves.Text = "Move " & SilverMoveCount & " - " & Microsoft.VisualBasic.Right(MoveHistory(counter).Source.Name, 2) & " to " & Microsoft.VisualBasic.Right(MoveHistory(counter).Destination.Name, 2)
-                        Case "Gold"
-                            GoldMoveCount = MoveHistory(counter).MoveNumber
-                            MainFrm.gold_moves.Text = "Move " & GoldMoveCount & " - " & Microsoft.VisualBasic.Right(MoveHistory(counter).Source.Name, 2) & " to " & Microsoft.VisualBasic.Right(MoveHistory(counter).Destination.Name, 2)
-                    End Select
-                Next
-            Else
-                SilverMoveCount = 0
-                GoldMoveCount = 0
-                If MoveHistory Is Nothing = False Then
-                    MoveHistory = Nothing
-                End If
-
-            End If
         End If
+        RebuildMoveCounts()
         ' Removed pawns are loaded only when a move history exists. With no moves, step 6 is
         ' skipped.
         If MoveHistory Is Nothing = False Then
@@ -266,11 +235,15 @@ Public Class Restoregame
                 MainFrm.pctCurrPlayer.Image = My.Forms.Graphics.pb_gold.Image
         End Select
         MainFrm.undo.Image = My.Forms.Graphics.pb_rollback_active.Image
+        ' A finished game leaves Undo disabled.
+        MainFrm.undo.Enabled = True
         Application.DoEvents()
         Cursor = Cursors.Default
         ' Because GameStage is set just before the check, only the player type decides whether the
         ' computer moves. That move runs before this window closes.
         GameStage = "Running"
+        ' Stop Game leaves this set, which would end the restored game at its first cast.
+        UserBreaksOffGame = False
         FirstMoveMade = True
         MainFrm.StopGame.Enabled = True
         If GameStage = "Running" And PlayerSequence(CurrentPlayer).MyTypeOfPlayer = "Computer Opponent" Then

@@ -11,6 +11,7 @@ Module Ui
     Private ReadOnly Handlers As New Queue(Of Action(Of Form))
     Private ReadOnly Handled As New HashSet(Of Form)
     Private Unexpected As Integer
+    Private HandlerFailure As ExceptionDispatchInfo
     Private DialogTimer As System.Windows.Forms.Timer
     ' My.Forms keeps its forms per thread, so the program's main window is kept here for the tests' thread.
     Private Host As MainFrm
@@ -25,6 +26,7 @@ Module Ui
     Private Sub Start()
         Dim ui As New Thread(
             Sub()
+                IO.File.Delete("Tablan.db")
                 ' The start reads the rule from the setting; the start test expects it on.
                 Global.Tablan.My.Settings.Rule8 = "1"
                 DialogTimer = New System.Windows.Forms.Timer With {.Interval = 100}
@@ -52,6 +54,13 @@ Module Ui
         Handled.RemoveWhere(Function(f) Not open.Contains(f))
         For Each dialog In open.Where(Function(f) Not Handled.Contains(f))
             Handled.Add(dialog)
+            ' My.Forms shows the same instance again, perhaps before the next tick.
+            Dim forget As FormClosedEventHandler = Nothing
+            forget = Sub()
+                         Handled.Remove(dialog)
+                         RemoveHandler dialog.FormClosed, forget
+                     End Sub
+            AddHandler dialog.FormClosed, forget
             Dim text = dialog.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
             If text IsNot Nothing Then Boxes.Add(dialog.Text & ": " & CStr(text.GetValue(dialog)))
             If Handlers.Count = 0 Then
@@ -61,7 +70,16 @@ Module Ui
             ElseIf Handlers.Peek() Is AnyBox Then
                 dialog.DialogResult = DialogResult.Cancel
             Else
-                Handlers.Dequeue()(dialog)
+                ' Posted, so that the timer ticks on for the dialogs this handler opens.
+                Dim handler = Handlers.Dequeue()
+                Host.BeginInvoke(Sub()
+                                     Try
+                                         handler(dialog)
+                                     Catch ex As Exception
+                                         HandlerFailure = ExceptionDispatchInfo.Capture(ex)
+                                         dialog.DialogResult = DialogResult.Cancel
+                                     End Try
+                                 End Sub)
             End If
         Next
     End Sub
@@ -80,11 +98,13 @@ Module Ui
                 Boxes.Clear()
                 Handlers.Clear()
                 Unexpected = 0
+                HandlerFailure = Nothing
                 For Each dialog In dialogs
                     Handlers.Enqueue(dialog)
                 Next
                 Try
                     work()
+                    If HandlerFailure IsNot Nothing Then HandlerFailure.Throw()
                     Assert.True(Handlers.Count = 0 OrElse Handlers.Peek() Is AnyBox, Handlers.Count & " expected dialog(s) did not open")
                     Assert.True(Unexpected = 0, "unexpected dialog(s): " & String.Join(" | ", Boxes))
                 Catch ex As Exception
@@ -124,8 +144,13 @@ Module Ui
         SetUpNewGame()
     End Sub
 
-    ''' <summary>Hands a cast to the game, as btn_cast_Click does once the sticks lie.</summary>
+    ''' <summary>Lays the sticks for a score and hands the cast to the game, as btn_cast_Click does.</summary>
     Public Sub Cast(score As Integer)
+        Dim backs = If(score = 2, 1, If(score = 8, 4, If(score = 12, 0, 2)))
+        Dim sticks = {Board.stick1, Board.stick2, Board.stick3, Board.stick4}
+        For i = 0 To 3
+            sticks(i).Tag = If(i < backs, "0", "1")
+        Next
         Board.lbl_score.Text = score.ToString
         ProcessThrow(score)
     End Sub
@@ -155,6 +180,16 @@ Module Ui
             square.Tag = Pawns(pawn).MyBaseLocation.Name
         End If
     End Sub
+
+    ''' <summary>Rows of a saved game in one of its five tables.</summary>
+    Public Function SavedRows(table As String, id As Integer) As Long
+        If Connect.State = ConnectionState.Closed Then Connect.Open()
+        Using command = Connect.CreateCommand()
+            command.CommandText = "select count(*) from " & table & If(table = "SaveGames", " where ID = @ID", " where GME_ID = @ID")
+            command.Parameters.AddWithValue("@ID", id)
+            Return CLng(command.ExecuteScalar())
+        End Using
+    End Function
 
     Public ReadOnly Property Board As MainFrm
         Get
