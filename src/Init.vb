@@ -258,6 +258,9 @@ Module Init
         MainFrm.draw.Image = Graphics.pb_draw_active.Image
         FirstMoveMade = False '' disable undo/back until a move is made
         If MoveHistory IsNot Nothing Then MoveHistory = Nothing
+        KilledPawns = Nothing
+        ' No score to spend until the first cast.
+        RemainingScore = -1
         RollBackPossible = False
         ' -1 together with MoveHistory = Nothing means no move is recorded yet.
         MoveHistoryInx = -1
@@ -298,6 +301,8 @@ Module Init
         Info("Game on, " & PlayerSequence(CurrentPlayer).myAlias & " please cast the sticks.")
         UserBreaksOffGame = False
         MainFrm.StopGame.Enabled = True
+        ' A finished game leaves Undo disabled.
+        MainFrm.undo.Enabled = True
         MainFrm.btn_cast.Enabled = True
         MainFrm.btn_cast.Image = Graphics.pb_cast_enabled.Image
         ' Set to Running before the computer cast below, so that click handler runs with the game

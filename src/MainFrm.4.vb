@@ -369,7 +369,7 @@ Partial Public Class MainFrm
     End Sub
 
     Private Sub btn_cast_MouseEnter(sender As Object, e As EventArgs) Handles btn_cast.MouseEnter
-        btn_cast.Image = Graphics.pb_cast_enabled.Image
+        btn_cast.Image = Graphics.pb_cast_gotfocus.Image
     End Sub
 
     Private Sub btn_cast_MouseLeave(sender As Object, e As EventArgs) Handles btn_cast.MouseLeave

@@ -56,6 +56,7 @@ Partial Public Class MainFrm
                 pctCurrPlayer.Image = Graphics.pb_grey.Image
                 ' The grey image marks a game with no winner.
                 Info("Game ended in draw.")
+                EndOfGame()
             Else
                 MsgBox("Draw has been denied, the Game continues.")
             End If
@@ -87,18 +88,19 @@ Partial Public Class MainFrm
                 ' winner.
                 If PlayerSequence(CurrentPlayer).myColor = "Gold" Then
                     message = PlayerSequence(Player.Silver).myAlias & " has won."
-                    pctCurrPlayer.Image = Graphics.pb_gold.Image
+                    pctCurrPlayer.Image = Graphics.pb_silver.Image
                     ' BringToFront runs before Visible so the crown is drawn above the overlapping
                     ' controls.
                     crown.BringToFront()
                     crown.Visible = True
                 Else
                     message = PlayerSequence(Player.Gold).myAlias & " has won."
-                    pctCurrPlayer.Image = Graphics.pb_silver.Image
+                    pctCurrPlayer.Image = Graphics.pb_gold.Image
                     crown.BringToFront()
                     crown.Visible = True
                 End If
                 Info(PlayerSequence(CurrentPlayer).myAlias & " has surrendered." & vbCrLf & message)
+                EndOfGame()
             Else
                 MsgBox("Yield has been cancelled, the Game continues.")
             End If
@@ -116,6 +118,18 @@ Partial Public Class MainFrm
         Else
             [yield].Image = Graphics.pb_yield_inactive.Image
         End If
+    End Sub
+
+    ''' <summary>
+    ''' Ends a game given up or agreed drawn, as the other game endings do.
+    ''' </summary>
+    Private Sub EndOfGame()
+        GameStage = "Idle"
+        btn_cast.Enabled = False
+        btn_cast.Image = Graphics.pb_cast_disabled.Image
+        move_options.Enabled = False
+        move_options.Image = Graphics.pb_moves_disabled.Image
+        StopGame.Enabled = False
     End Sub
 
     Private Sub StopGame_Click(sender As Object, e As EventArgs) Handles StopGame.Click

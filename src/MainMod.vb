@@ -102,7 +102,7 @@ Module MainMod
                         MainFrm.move_options.Enabled = False
                         MainFrm.move_options.Image = Graphics.pb_moves_disabled.Image
                         MainFrm.btn_cast.Enabled = False
-                        MainFrm.btn_cast.Image = Graphics.pb_cast_enabled.Image
+                        MainFrm.btn_cast.Image = Graphics.pb_cast_disabled.Image
                         MainFrm.undo.Enabled = False
                         MainFrm.undo.Image = Graphics.pb_rollback_inactive.Image
                         Waiting4Selection = False
@@ -140,7 +140,7 @@ Module MainMod
                     MainFrm.StopGame.Enabled = False
                     MainFrm.move_options.Image = Graphics.pb_moves_disabled.Image
                     MainFrm.btn_cast.Enabled = False
-                    MainFrm.btn_cast.Image = Graphics.pb_cast_enabled.Image
+                    MainFrm.btn_cast.Image = Graphics.pb_cast_disabled.Image
                     MainFrm.undo.Enabled = False
                     MainFrm.undo.Image = Graphics.pb_rollback_inactive.Image
                     Waiting4Selection = False
@@ -321,6 +321,7 @@ Module MainMod
             Silver_Count = LandedPieces("Silver")
             If Gold_Count = Silver_Count Then
                 msg = "Both players brought " & Gold_Count & " Pieces home. Game ends in a draw."
+                MainFrm.pctCurrPlayer.Image = Graphics.pb_grey.Image
             Else
                 If Gold_Count > Silver_Count Then
                     ' PlayerSequence(0) is always named for Gold and PlayerSequence(1) for Silver,
@@ -348,6 +349,7 @@ Module MainMod
                 Silver_Count = LandedPieces("Silver")
                 If Gold_Count = Silver_Count Then
                     msg = PlayerSequence(CurrentPlayer).myAlias & " finished the game. Both players brought " & Gold_Count & " Pieces home. Game ends in a draw."
+                    MainFrm.pctCurrPlayer.Image = Graphics.pb_grey.Image
                 Else
                     If Gold_Count > Silver_Count Then
                         msg = PlayerSequence(CurrentPlayer).myAlias & " finished the game. " & PlayerSequence(0).myAlias & " has landed " & (Gold_Count - Silver_Count).ToString
@@ -365,15 +367,14 @@ Module MainMod
 
         'Do all resetting
         If result Then
-            ' Shared reset for both outcomes. The cast button image is set to enabled while the
-            ' button itself stays disabled.
-            MainFrm.crown.Visible = True
+            ' Shared reset for both outcomes. Only a win shows the crown.
+            MainFrm.crown.Visible = Gold_Count <> Silver_Count
             GameStage = "Idle"
             MainFrm.StopGame.Enabled = False
             MainFrm.move_options.Enabled = False
             MainFrm.move_options.Image = Graphics.pb_moves_disabled.Image
             MainFrm.btn_cast.Enabled = False
-            MainFrm.btn_cast.Image = Graphics.pb_cast_enabled.Image
+            MainFrm.btn_cast.Image = Graphics.pb_cast_disabled.Image
             MainFrm.undo.Enabled = False
             MainFrm.undo.Image = Graphics.pb_rollback_inactive.Image
             MainFrm.draw.Image = Graphics.pb_draw_inactive.Image
@@ -1538,7 +1539,7 @@ NextOccurrence:
                 ReDim KilledPawns(KilledPawnInx)
             Else
                 'Some times already struck. Redim by adding one and preserve the data
-                KilledPawnInx += 1
+                KilledPawnInx = KilledPawns.Length
                 ReDim Preserve KilledPawns(KilledPawnInx)
             End If
 
@@ -1602,8 +1603,8 @@ NextOccurrence:
                     '"Drop target is a descendant of the drag source"
                     DisAllowDropOnAll()
 
-                    'Only move pawns of my color that can move
-                    If Pawns(pawnInx).MyColor = PlayerSequence(CurrentPlayer).myColor And Pawns(pawnInx).CanMove = True Then
+                    'Only move pawns of my color that can move, while a cast waits to be spent
+                    If Pawns(pawnInx).MyColor = PlayerSequence(CurrentPlayer).myColor And Pawns(pawnInx).CanMove = True And Waiting4Selection Then
                         MouseIsDown = True
                         ' A drop back on the source cell is accepted, and DoBoardDragDrop records
                         ' nothing because the names match.

@@ -169,12 +169,13 @@ Public Class GameTests
                  Assert.True(Board.crown.Visible)
                  Assert.Same(Art.pb_gold.Image, Board.pctCurrPlayer.Image)
                  Assert.False(Board.btn_cast.Enabled)
+                 Assert.Same(Art.pb_cast_disabled.Image, Board.btn_cast.Image)
                  Assert.Equal("Silver has no more playable pieces. Gold has landed 1 piece(s) more and wins the game.", Status())
              End Sub, Answer(DialogResult.OK))
     End Sub
 
     <Fact>
-    Public Sub A_draw_offer_declined_goes_on_and_accepted_greys_the_current_pawn()
+    Public Sub A_draw_offer_declined_goes_on_and_accepted_ends_the_game_with_the_grey_pawn()
         Play(Sub()
                  NewGame()
                  Click(Board.draw)
@@ -182,15 +183,20 @@ Public Class GameTests
                  Click(Board.draw)
                  Assert.Same(Art.pb_grey.Image, Board.pctCurrPlayer.Image)
                  Assert.Equal("Game ended in draw.", Status())
+                 Assert.Equal("Idle", GameStage)
+                 Assert.Equal({False, False, False}, {Board.btn_cast.Enabled, Board.move_options.Enabled, Board.StopGame.Enabled})
              End Sub, Answer(DialogResult.No), Answer(DialogResult.OK), Answer(DialogResult.Yes))
     End Sub
 
     <Fact>
-    Public Sub Yielding_gives_the_game_to_the_other_side()
+    Public Sub Yielding_ends_the_game_with_the_other_side_crowned()
         Play(Sub()
                  NewGame()
                  Click(Board.yield)
                  Assert.True(Board.crown.Visible)
+                 Assert.Same(Art.pb_silver.Image, Board.pctCurrPlayer.Image)
+                 Assert.Equal("Idle", GameStage)
+                 Assert.Equal({False, False, False}, {Board.btn_cast.Enabled, Board.move_options.Enabled, Board.StopGame.Enabled})
                  Assert.Equal("Gold has surrendered." & vbCrLf & "Silver has won.", Status())
              End Sub, Answer(DialogResult.Yes))
     End Sub
