@@ -266,18 +266,23 @@ Public Class Rollback
             End If
         Next i
 
+        ' Score and RemainingScore come from the earliest undone record, so the returned player
+        ' resumes with what it had before that move: what was left after it plus the squares it
+        ' covered, counted from the square names as DoBoardDragDrop counts them.
+        score = MoveHistory(lowrange).Score
+        MainFrm.lbl_score.Text = score.ToString
+        Select Case PlayerSequence(MoveHistory(lowrange).PlayerInx).myColor
+            Case "Gold"
+                RemainingScore = MoveHistory(lowrange).RemainingScore + CInt(Strings.Right(MoveHistory(lowrange).Destination.Name, 2)) - CInt(Strings.Right(MoveHistory(lowrange).Source.Name, 2))
+            Case "Silver"
+                RemainingScore = MoveHistory(lowrange).RemainingScore + CInt(Mid(MoveHistory(lowrange).Destination.Name, 4, 2)) - CInt(Mid(MoveHistory(lowrange).Source.Name, 4, 2))
+        End Select
+
         'vervang movehistory met nieuwe tot en met RecNum
         If lowrange = 0 Then
             If Debugrun Then WriteLog("[RollBack] undo rec = 0 dus legen History")
             MoveHistory = Nothing
         Else
-            ' Score and RemainingScore come from the earliest undone record, so the returned
-            ' player resumes with that move's values. When every move is undone, this branch is
-            ' skipped and score stays 0.
-            score = MoveHistory(lowrange).Score
-            MainFrm.lbl_score.Text = score.ToString
-            RemainingScore = MoveHistory(lowrange).RemainingScore
-
             If Debugrun Then WriteLog("[RollBack] lengte History =" & MoveHistory.Length)
             ' This copies records 0 to lowrange-1 into a fresh array. NewHistory starts as
             ' Nothing, which is how the first pass knows to use index 0.
@@ -297,35 +302,9 @@ Public Class Rollback
 
 
         'settings
+        RebuildMoveCounts()
         If MoveHistory IsNot Nothing Then
-            ' A single remaining record is read alone. With two or more, only the last two are
-            ' read, one per player. For example, 4 records read indexes 2 and 3. A color absent
-            ' from those records keeps the decremented count from the undo loop.
-            Dim ArrayLow As Integer = -1
-            If MoveHistory.Length = 1 Then
-                ArrayLow = 1
-            ElseIf MoveHistory.Length >= 1 Then
-                ArrayLow = 2
-            End If
-            If ArrayLow <> -1 Then 'alleen als er nog moves zijn lees tot en met de 2e laatste
-                For i = MoveHistory.Length - ArrayLow To MoveHistory.Length - 1
-
-                    Select Case PlayerSequence(MoveHistory(i).PlayerInx).myColor
-                        Case "Silver"
-                            SilverMoveCount = MoveHistory(i).MoveNumber
-                            MainFrm.silver_moves.Text = "Move " & SilverMoveCount & " - " & Strings.Right(MoveHistory(i).Source.Name, 2) & " to " & Strings.Right(MoveHistory(i).Destination.Name, 3)
-                        Case "Gold"
-                            GoldMoveCount = MoveHistory(i).MoveNumber
-                            MainFrm.gold_moves.Text = "Move " & GoldMoveCount & " - " & Strings.Right(MoveHistory(i).Source.Name, 2) & " to " & Strings.Right(MoveHistory(i).Destination.Name, 3)
-                    End Select
-                Next i
-            End If
             MoveHistoryINX = CInt(MoveHistory.Length - 1)
-        Else
-            SilverMoveCount = 0
-            GoldMoveCount = 0
-            MainFrm.silver_moves.Text = ""
-            MainFrm.gold_moves.Text = ""
         End If
 
         ' The list is not rebuilt after a rollback, so the button is disabled to stop a second
@@ -348,8 +327,8 @@ Public Class Rollback
 
 
 
-        ' The score passed here is the restored record's Score, or 0 when every move was undone.
-        If RemainingScore = 0 Then
+        ' The whole cast back gets the full move list, a half left the half-score list.
+        If RemainingScore = score Then
             Call GetPossibleMoves(score)
             RemainingScore = score
         Else
@@ -358,6 +337,10 @@ Public Class Rollback
 
         Meld("Rollback completed, click Exit to return to Game.")
         GameStage = "Running"
+        ' As ProcessThrow leaves the board while a score is being spent.
+        MainFrm.btn_cast.Enabled = False
+        MainFrm.btn_cast.Image = Graphics.pb_cast_disabled.Image
+        Waiting4Selection = True
 
         Select Case PlayerSequence(CurrentPlayer).MyTypeOfPlayer
             Case "Human Opponent"
@@ -387,7 +370,7 @@ Public Class Rollback
                 x = KilledPawns(i).PawnInx
                 If Debugrun Then WriteLog("[RollBack-ReviveKilledPawns] Gevonden Killed pawninx= " & x)
                 pb = KilledPawns(i).KillingField
-                If Pawns(x).MyColor = "Green" Then
+                If Pawns(x).MyColor = "Silver" Then
                     pb.Image = Graphics.pb_silver.Image
                 Else
                     pb.Image = Graphics.pb_gold.Image
