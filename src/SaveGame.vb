@@ -53,7 +53,13 @@ Public Class SaveGame
 
         Meld("Step1: Save Meta Game Data")
 
-        If WriteToSaveGames(GME_ID, Description) = True Then
+        ' Under Mono a modal dialog disables its owner, and then every button of the board reads
+        ' as disabled; the board is enabled while its button states are written.
+        Dim BoardEnabled As Boolean = MainFrm.Enabled
+        MainFrm.Enabled = True
+        Dim MetaDataSaved As Boolean = WriteToSaveGames(GME_ID, Description)
+        MainFrm.Enabled = BoardEnabled
+        If MetaDataSaved = True Then
             Meld("Step 1 complete")
         Else
             ErrorMsg = "Could not save Meta Game Data"

@@ -45,6 +45,7 @@ Public Class SaveGameTests
                  Assert.Equal({2, 12}, {KilledPawns.Single().MoveInx, KilledPawns.Single().PawnInx})
                  Assert.Equal(CInt(Player.Gold), CurrentPlayer)
                  Assert.Equal(4, RemainingScore)
+                 Assert.Equal({False, True}, {Board.btn_cast.Enabled, Board.move_options.Enabled})
                  Assert.Equal("8", Board.lbl_score.Text)
                  Assert.Equal("0", Board.stick4.Tag)
                  Assert.Same(Gold(20), Pawns(11).Destination2)
