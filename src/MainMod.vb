@@ -1281,14 +1281,9 @@ NextOccurrence:
         'Target Cell prospecting
         Dim DestinationPawnNummer As Integer = (GetPawnInx(pb_sender))
 
-        Select Case PlayerSequence(CurrentPlayer).myColor
-            Case "Gold"
-                ' The distance in cells, for example from number 12 to 17 gives 5. This is later
-                ' subtracted from RemainingScore.
-                CellMoveCount = CInt(Right(pb_sender.Name, 2)) - CInt(Right(pb_source.Name, 2))
-            Case "Silver"
-                CellMoveCount = CInt(Mid(pb_sender.Name, 4, 2)) - CInt(Mid(pb_source.Name, 4, 2))
-        End Select
+        ' The distance in cells, for example from number 12 to 17 gives 5. This is later
+        ' subtracted from RemainingScore.
+        CellMoveCount = CellsCovered(PlayerSequence(CurrentPlayer).myColor, pb_source, pb_sender)
 
         'Source and destination are not identical. The move should be written away to make it undoable correctly
 
@@ -1415,6 +1410,20 @@ NextOccurrence:
             End If
         End If
     End Sub
+    ''' <summary>
+    ''' The number of cells from Source to Destination on the route of Color, from the cell numbers
+    ''' in their names; -1 for any other colour.
+    ''' </summary>
+    Function CellsCovered(Color As String, Source As PictureBox, Destination As PictureBox) As Integer
+        Select Case Color
+            Case "Gold"
+                Return CInt(Right(Destination.Name, 2)) - CInt(Right(Source.Name, 2))
+            Case "Silver"
+                Return CInt(Mid(Destination.Name, 4, 2)) - CInt(Mid(Source.Name, 4, 2))
+        End Select
+        Return -1
+    End Function
+
     ''' <summary>
     ''' Resets both move counters and labels, then replays every record of MoveHistory. Later
     ''' records overwrite earlier ones, so each colour shows the number and squares of its own

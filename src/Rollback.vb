@@ -185,7 +185,6 @@ Public Class Rollback
         Dim ErrorMessage As String = ""
         Dim pbsource As PictureBox = Nothing
         Dim pbDestination As PictureBox = Nothing
-        Dim playerInx As Integer = -1
         Dim pawninx As Integer = -1
         Dim NewCount As Integer = -1
         Dim NewHistory() As MoveHistoryRecord
@@ -229,7 +228,6 @@ Public Class Rollback
         ' pawn standing on it, and an empty Tag marks an empty square.
         For i = MoveHistory.Length - 1 To lowrange Step -1
             pawninx = MoveHistory(i).PawnInx
-            playerInx = MoveHistory(i).PlayerInx
             pbsource = MoveHistory(i).Source
             pbDestination = MoveHistory(i).Destination
             pbsource.Image = pbDestination.Image
@@ -248,16 +246,6 @@ Public Class Rollback
             If Debugrun Then WriteLog("[RollBack] terugzetten pawn van " & pbDestination.Name & " naar " & pbsource.Name)
             If Debugrun Then WriteLog("Rollback ------------------")
 
-            'Iedere move 1 afhalen
-            Select Case PlayerSequence(playerInx).myColor
-                Case "Silver"
-                    ' Each undone move lowers its player's count by one. Any remaining history
-                    ' then overwrites these counts below.
-                    SilverMoveCount -= 1
-                Case "Gold"
-                    GoldMoveCount -= 1
-            End Select
-
             If MoveHistory(i).KillCount <> 0 Then 'verwijderde pawns terugzetten
                 If Debugrun Then WriteLog("[RollBack] Killcount <>0 , dus pawns terugzetten")
                 ' KilledPawns entries are keyed by the move's RecNum, not by the array index i.
@@ -271,12 +259,7 @@ Public Class Rollback
         ' covered, counted from the square names as DoBoardDragDrop counts them.
         score = MoveHistory(lowrange).Score
         MainFrm.lbl_score.Text = score.ToString
-        Select Case PlayerSequence(MoveHistory(lowrange).PlayerInx).myColor
-            Case "Gold"
-                RemainingScore = MoveHistory(lowrange).RemainingScore + CInt(Strings.Right(MoveHistory(lowrange).Destination.Name, 2)) - CInt(Strings.Right(MoveHistory(lowrange).Source.Name, 2))
-            Case "Silver"
-                RemainingScore = MoveHistory(lowrange).RemainingScore + CInt(Mid(MoveHistory(lowrange).Destination.Name, 4, 2)) - CInt(Mid(MoveHistory(lowrange).Source.Name, 4, 2))
-        End Select
+        RemainingScore = MoveHistory(lowrange).RemainingScore + CellsCovered(PlayerSequence(MoveHistory(lowrange).PlayerInx).myColor, MoveHistory(lowrange).Source, MoveHistory(lowrange).Destination)
 
         'vervang movehistory met nieuwe tot en met RecNum
         If lowrange = 0 Then
@@ -330,7 +313,6 @@ Public Class Rollback
         ' The whole cast back gets the full move list, a half left the half-score list.
         If RemainingScore = score Then
             Call GetPossibleMoves(score)
-            RemainingScore = score
         Else
             Call GetHalfScorePossibilities()
         End If

@@ -103,7 +103,7 @@ Module SQL
     ''' <summary>
     ''' Runs one delete. The value ID is bound to @ID in SQLCmd.
     ''' </summary>
-    Public Function RemoveSaveGame(ByVal SQLCmd As String, Optional ByVal ID As Integer = -1) As Boolean
+    Public Function RemoveSaveGame(ByVal SQLCmd As String, ByVal ID As Integer) As Boolean
 
         RemoveSaveGame = False
 
