@@ -67,7 +67,7 @@ Public Class GameFlowTests
     Public Sub The_pointer_on_the_cast_button_shows_its_got_focus_image()
         Play(Sub()
                  NewGame()
-                 GetType(Control).GetMethod("OnMouseEnter", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Board.btn_cast, {EventArgs.Empty})
+                 MouseEnter(Board.btn_cast)
                  Assert.Same(Art.pb_cast_gotfocus.Image, Board.btn_cast.Image)
              End Sub)
     End Sub

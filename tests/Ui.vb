@@ -126,14 +126,24 @@ Module Ui
         Return Sub(box) box.DialogResult = result
     End Function
 
+    ''' <summary>Raises one of a control's events through its protected On... method, as the pointer does.</summary>
+    Private Sub Raise(control As Control, onEvent As String, args As EventArgs)
+        GetType(Control).GetMethod(onEvent, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(control, {args})
+    End Sub
+
     ''' <summary>Raises a control's Click event, as a mouse click does.</summary>
     Public Sub Click(control As Control)
-        GetType(Control).GetMethod("OnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(control, {EventArgs.Empty})
+        Raise(control, "OnClick", EventArgs.Empty)
     End Sub
 
     ''' <summary>Presses a mouse button on a control, as the pointer does.</summary>
     Public Sub MouseDown(control As Control, button As MouseButtons)
-        GetType(Control).GetMethod("OnMouseDown", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(control, {New MouseEventArgs(button, 1, 5, 5, 0)})
+        Raise(control, "OnMouseDown", New MouseEventArgs(button, 1, 5, 5, 0))
+    End Sub
+
+    ''' <summary>Moves the pointer onto a control.</summary>
+    Public Sub MouseEnter(control As Control)
+        Raise(control, "OnMouseEnter", EventArgs.Empty)
     End Sub
 
     ''' <summary>A fresh game of two human sides, Gold to cast first, rule 8 off.</summary>
