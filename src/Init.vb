@@ -256,6 +256,8 @@ Module Init
         MainFrm.silver_moves.Text = ""
         MainFrm.yield.Image = Graphics.pb_yield_active.Image
         MainFrm.draw.Image = Graphics.pb_draw_active.Image
+        MainFrm.move_options.Enabled = False
+        MainFrm.move_options.Image = Graphics.pb_moves_disabled.Image
         FirstMoveMade = False '' disable undo/back until a move is made
         If MoveHistory IsNot Nothing Then MoveHistory = Nothing
         KilledPawns = Nothing

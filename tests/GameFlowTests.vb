@@ -47,6 +47,19 @@ Public Class GameFlowTests
     End Sub
 
     <Fact>
+    Public Sub A_new_game_leaves_no_moves_of_the_last_cast_on_the_moves_button()
+        Play(Sub()
+                 NewGame()
+                 Cast(12)
+                 NewGame()
+                 Assert.False(Board.move_options.Enabled)
+                 Click(Board.move_options)
+                 Assert.Equal(StartSquares, Pawns.Select(Function(p) p.MyCurrentLocation.Name).ToArray())
+                 Assert.Null(MoveHistory)
+             End Sub)
+    End Sub
+
+    <Fact>
     Public Sub A_game_ending_level_shows_the_grey_pawn_and_no_crown()
         Play(Sub()
                  NewGame()
