@@ -125,10 +125,10 @@ Partial Public Class MainFrm
         If DiceClickBeingProcessed Then
             Exit Sub
         End If
-        DiceClickBeingProcessed = True
 
         If Not Waiting4Selection Then    'zorgt ervoor dat de geselecteerde dobbelsteen eerst geplaats of verplaatst moet worden
             'bekijk of een speler moet casten,  of dat eerst de storm pion geplaatst of verplaatst moet worden
+            DiceClickBeingProcessed = True
 
             btn_cast.Image = Graphics.pb_cast_disabled.Image
             ' Paints the disabled image before the button is disabled and the blocking animation

@@ -122,6 +122,19 @@ Public Class SaveGameTests
     End Sub
 
     <Fact>
+    Public Sub A_cast_clicked_while_a_move_is_awaited_leaves_the_sticks_castable_in_a_restored_game()
+        Play(Sub()
+                 NewGame()
+                 Board.ToolStripMenuItem4.PerformClick()
+                 Cast(12)
+                 Board.btn_cast_Click(Nothing, Nothing)
+                 Board.ToolStripMenuItem5.PerformClick()
+                 Click(Board.btn_cast)
+                 Assert.NotEqual("Game on, Gold please cast the sticks.", Status())
+             End Sub, SaveAs("Cast waits"), Answer(DialogResult.Yes), RestoreNewest)
+    End Sub
+
+    <Fact>
     Public Sub A_game_without_moves_restored_after_a_finished_game_has_Undo_and_no_struck_pawns()
         Play(Sub()
                  NewGame()
