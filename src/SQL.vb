@@ -46,6 +46,8 @@ Module SQL
                     End With
                     lv.Items.Add(lv_item)
                 Loop
+                reader.Close()
+                .Dispose()
             End With
 
             ' With no saved games, the detail fields and the restore button are left as they were.
@@ -693,8 +695,6 @@ Module SQL
 
         Dim SqlCmd As String
         Dim mySaveSqlCmd As String = ""
-        Dim MySource As String
-        Dim MyDestination As String
 
         Try
             If Connect.State = ConnectionState.Closed Then Connect.Open()
@@ -707,8 +707,6 @@ Module SQL
                 "VALUES ("
 
             For Inx As Integer = 0 To KilledPawns.Length - 1
-                MySource = MoveHistory(Inx).Source.Name
-                MyDestination = MoveHistory(Inx).Destination.Name
                 WhereInString = Inx & "," & _
                     KilledPawns(Inx).MoveInx & "," & _
                     ID & "," & _
