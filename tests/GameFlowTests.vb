@@ -32,13 +32,7 @@ Public Class GameFlowTests
     Public Sub A_new_game_after_a_finished_one_has_Undo_and_none_of_its_strikes()
         Play(Sub()
                  NewGame()
-                 For i = 13 To 23
-                     Place(i, Board.WasteBin)
-                 Next
-                 Place(12, Gold(38))
-                 Place(0, Gold(36))
-                 Cast(2)
-                 Drag(Gold(36), Gold(38))
+                 FinishWithAStrike()
                  Assert.Equal("Idle", GameStage)
                  NewGame()
                  Assert.Null(KilledPawns)

@@ -140,13 +140,7 @@ Public Class SaveGameTests
                  NewGame()
                  Board.ToolStripMenuItem4.PerformClick()
                  NewGame()
-                 For i = 13 To 23
-                     Place(i, Board.WasteBin)
-                 Next
-                 Place(12, Gold(38))
-                 Place(0, Gold(36))
-                 Cast(2)
-                 Drag(Gold(36), Gold(38))
+                 FinishWithAStrike()
                  Board.ToolStripMenuItem5.PerformClick()
                  Assert.Null(KilledPawns)
                  Assert.True(Board.undo.Enabled)

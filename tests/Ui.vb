@@ -191,6 +191,17 @@ Module Ui
         End If
     End Sub
 
+    ''' <summary>Ends the running game: Silver keeps one pawn, on Gold's 38, and Gold's first pawn strikes it there from 36.</summary>
+    Public Sub FinishWithAStrike()
+        For i = 13 To 23
+            Place(i, Board.WasteBin)
+        Next
+        Place(12, Gold(38))
+        Place(0, Gold(36))
+        Cast(2)
+        Drag(Gold(36), Gold(38))
+    End Sub
+
     ''' <summary>Rows of a saved game in one of its five tables.</summary>
     Public Function SavedRows(table As String, id As Integer) As Long
         If Connect.State = ConnectionState.Closed Then Connect.Open()
