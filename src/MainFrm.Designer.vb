@@ -26,16 +26,16 @@ Partial Class MainFrm
     Friend WithEvents NewGameToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents StopGame As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents ToolStripMenuItem1 As System.Windows.Forms.ToolStripSeparator
-    Friend WithEvents ToolStripMenuItem4 As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents ToolStripMenuItem5 As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents ToolStripMenuItem6 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents SaveCurrentGameToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents LoadPreviousGameToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents RemoveSavedGameToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents ToolStripSeparator1 As System.Windows.Forms.ToolStripSeparator
     Friend WithEvents ExitGameToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents HelpToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents ToolStripMenuItem2 As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents ToolStripMenuItem3 As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents ProfessorFinkelsAgonGameToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents AboutAgonTheQueensGuardsToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents GameRulesToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents AboutProfessorFinkelToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ProfessorFinkelsTablanGameToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents AboutTablanToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents Timer As System.Windows.Forms.Timer
     Friend WithEvents Label3 As System.Windows.Forms.Label
     Friend WithEvents lbl_score As System.Windows.Forms.Label
@@ -99,7 +99,7 @@ Partial Class MainFrm
     Friend WithEvents c_s13_g25 As System.Windows.Forms.PictureBox
     Friend WithEvents focus_kader As System.Windows.Forms.PictureBox
     Friend WithEvents pb_temp As System.Windows.Forms.PictureBox
-    Friend WithEvents ToolStripMenuItem7 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ShowRoutesToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents move_options As System.Windows.Forms.PictureBox
     Friend WithEvents silver_moves As System.Windows.Forms.TextBox
     Friend WithEvents gold_moves As System.Windows.Forms.TextBox
@@ -110,7 +110,7 @@ Partial Class MainFrm
     Friend WithEvents focus_kader2 As System.Windows.Forms.PictureBox
     Friend WithEvents ToolTip As System.Windows.Forms.ToolTip
     Friend WithEvents lamp As System.Windows.Forms.PictureBox
-    Friend WithEvents ToolStripMenuItem8 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents SettingsToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents GameSettingsToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents Label1 As System.Windows.Forms.Label
     Friend WithEvents new_game As System.Windows.Forms.PictureBox

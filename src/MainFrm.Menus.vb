@@ -362,7 +362,7 @@ Partial Public Class MainFrm
         DoBoardMouseDown(sender, e)
     End Sub
 
-    Private Sub ToolStripMenuItem7_Click(sender As Object, e As EventArgs) Handles ToolStripMenuItem7.Click
+    Private Sub ShowRoutesToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles ShowRoutesToolStripMenuItem.Click
         ' Unlike the other windows here, Routes opens modeless, so the board can still be used
         ' while it is visible.
         Routes.Show()
@@ -427,7 +427,7 @@ Partial Public Class MainFrm
         new_game.Image = Graphics.pb_new_game_active.Image
     End Sub
 
-    Private Sub ToolStripMenuItem4_Click(sender As Object, e As EventArgs) Handles ToolStripMenuItem4.Click
+    Private Sub SaveCurrentGameToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles SaveCurrentGameToolStripMenuItem.Click
         ' Saving needs GameStage to be exactly "Running". Every other stage only shows the notice.
         If GameStage <> "Running" Then
             MsgBox("One can only save running Games.", MsgBoxStyle.Information, Title:="Alquerque says:")
@@ -442,7 +442,7 @@ Partial Public Class MainFrm
         End If
     End Sub
 
-    Private Sub ToolStripMenuItem5_Click(sender As Object, e As EventArgs) Handles ToolStripMenuItem5.Click
+    Private Sub LoadPreviousGameToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles LoadPreviousGameToolStripMenuItem.Click
 
         ' if a game is running we ask for confirmation of game stop
         If GameStage = "Running" Then
@@ -496,7 +496,7 @@ Partial Public Class MainFrm
 
     End Sub
 
-    Private Sub ToolStripMenuItem6_Click(sender As Object, e As EventArgs) Handles ToolStripMenuItem6.Click
+    Private Sub RemoveSavedGameToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles RemoveSavedGameToolStripMenuItem.Click
         RemoveSaveGames.ShowDialog()
     End Sub
 
@@ -537,7 +537,7 @@ Partial Public Class MainFrm
         Settings.ShowDialog()
     End Sub
 
-    Private Sub ToolStripMenuItem2_Click(sender As Object, e As EventArgs) Handles ToolStripMenuItem2.Click
+    Private Sub GameRulesToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles GameRulesToolStripMenuItem.Click
         ' Element 0 of the command-line arguments is the program itself, so the help file is
         ' looked up beside the executable.
         Dim ExecutablePath As String = Environment.GetCommandLineArgs()(0)
@@ -548,15 +548,15 @@ Partial Public Class MainFrm
 
     End Sub
 
-    Private Sub AboutAgonTheQueensGuardsToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles AboutAgonTheQueensGuardsToolStripMenuItem.Click
+    Private Sub AboutTablanToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles AboutTablanToolStripMenuItem.Click
         frmAbout.ShowDialog()
     End Sub
 
-    Private Sub ToolStripMenuItem3_Click(sender As Object, e As EventArgs) Handles ToolStripMenuItem3.Click
+    Private Sub AboutProfessorFinkelToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles AboutProfessorFinkelToolStripMenuItem.Click
         Finkel.ShowDialog()
     End Sub
 
-    Private Sub ProfessorFinkelsAgonGameToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles ProfessorFinkelsAgonGameToolStripMenuItem.Click
+    Private Sub ProfessorFinkelsTablanGameToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles ProfessorFinkelsTablanGameToolStripMenuItem.Click
         ' The article is looked up by file name in the application folder.
         Dim pdfPath As String = Path.Combine(My.Application.Info.DirectoryPath, "tablan.pdf")
 

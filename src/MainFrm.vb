@@ -15,19 +15,19 @@ Partial Public Class MainFrm
         Me.NewGameToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.StopGame = New System.Windows.Forms.ToolStripMenuItem()
         Me.ToolStripMenuItem1 = New System.Windows.Forms.ToolStripSeparator()
-        Me.ToolStripMenuItem4 = New System.Windows.Forms.ToolStripMenuItem()
-        Me.ToolStripMenuItem5 = New System.Windows.Forms.ToolStripMenuItem()
-        Me.ToolStripMenuItem6 = New System.Windows.Forms.ToolStripMenuItem()
+        Me.SaveCurrentGameToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
+        Me.LoadPreviousGameToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
+        Me.RemoveSavedGameToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.ToolStripSeparator1 = New System.Windows.Forms.ToolStripSeparator()
         Me.ExitGameToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
-        Me.ToolStripMenuItem8 = New System.Windows.Forms.ToolStripMenuItem()
+        Me.SettingsToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.GameSettingsToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.HelpToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
-        Me.ToolStripMenuItem7 = New System.Windows.Forms.ToolStripMenuItem()
-        Me.ToolStripMenuItem2 = New System.Windows.Forms.ToolStripMenuItem()
-        Me.ToolStripMenuItem3 = New System.Windows.Forms.ToolStripMenuItem()
-        Me.ProfessorFinkelsAgonGameToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
-        Me.AboutAgonTheQueensGuardsToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
+        Me.ShowRoutesToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
+        Me.GameRulesToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
+        Me.AboutProfessorFinkelToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
+        Me.ProfessorFinkelsTablanGameToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
+        Me.AboutTablanToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.Timer = New System.Windows.Forms.Timer(Me.components)
         Me.Label3 = New System.Windows.Forms.Label()
         Me.lbl_score = New System.Windows.Forms.Label()
@@ -185,7 +185,7 @@ Partial Public Class MainFrm
         'MenuStrip
         '
         Me.MenuStrip.ImageScalingSize = New System.Drawing.Size(24, 24)
-        Me.MenuStrip.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.FileToolStripMenuItem, Me.ToolStripMenuItem8, Me.HelpToolStripMenuItem})
+        Me.MenuStrip.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.FileToolStripMenuItem, Me.SettingsToolStripMenuItem, Me.HelpToolStripMenuItem})
         Me.MenuStrip.Location = New System.Drawing.Point(0, 0)
         Me.MenuStrip.Name = "MenuStrip"
         Me.MenuStrip.Size = New System.Drawing.Size(867, 24)
@@ -194,7 +194,7 @@ Partial Public Class MainFrm
         '
         'FileToolStripMenuItem
         '
-        Me.FileToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.NewGameToolStripMenuItem, Me.StopGame, Me.ToolStripMenuItem1, Me.ToolStripMenuItem4, Me.ToolStripMenuItem5, Me.ToolStripMenuItem6, Me.ToolStripSeparator1, Me.ExitGameToolStripMenuItem})
+        Me.FileToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.NewGameToolStripMenuItem, Me.StopGame, Me.ToolStripMenuItem1, Me.SaveCurrentGameToolStripMenuItem, Me.LoadPreviousGameToolStripMenuItem, Me.RemoveSavedGameToolStripMenuItem, Me.ToolStripSeparator1, Me.ExitGameToolStripMenuItem})
         Me.FileToolStripMenuItem.Name = "FileToolStripMenuItem"
         Me.FileToolStripMenuItem.Size = New System.Drawing.Size(37, 20)
         Me.FileToolStripMenuItem.Text = "File"
@@ -217,23 +217,23 @@ Partial Public Class MainFrm
         Me.ToolStripMenuItem1.Name = "ToolStripMenuItem1"
         Me.ToolStripMenuItem1.Size = New System.Drawing.Size(194, 6)
         '
-        'ToolStripMenuItem4
+        'SaveCurrentGameToolStripMenuItem
         '
-        Me.ToolStripMenuItem4.Name = "ToolStripMenuItem4"
-        Me.ToolStripMenuItem4.Size = New System.Drawing.Size(197, 22)
-        Me.ToolStripMenuItem4.Text = "Save Current Game ..."
+        Me.SaveCurrentGameToolStripMenuItem.Name = "SaveCurrentGameToolStripMenuItem"
+        Me.SaveCurrentGameToolStripMenuItem.Size = New System.Drawing.Size(197, 22)
+        Me.SaveCurrentGameToolStripMenuItem.Text = "Save Current Game ..."
         '
-        'ToolStripMenuItem5
+        'LoadPreviousGameToolStripMenuItem
         '
-        Me.ToolStripMenuItem5.Name = "ToolStripMenuItem5"
-        Me.ToolStripMenuItem5.Size = New System.Drawing.Size(197, 22)
-        Me.ToolStripMenuItem5.Text = "Load Previous Game ..."
+        Me.LoadPreviousGameToolStripMenuItem.Name = "LoadPreviousGameToolStripMenuItem"
+        Me.LoadPreviousGameToolStripMenuItem.Size = New System.Drawing.Size(197, 22)
+        Me.LoadPreviousGameToolStripMenuItem.Text = "Load Previous Game ..."
         '
-        'ToolStripMenuItem6
+        'RemoveSavedGameToolStripMenuItem
         '
-        Me.ToolStripMenuItem6.Name = "ToolStripMenuItem6"
-        Me.ToolStripMenuItem6.Size = New System.Drawing.Size(197, 22)
-        Me.ToolStripMenuItem6.Text = "Remove Saved Game ..."
+        Me.RemoveSavedGameToolStripMenuItem.Name = "RemoveSavedGameToolStripMenuItem"
+        Me.RemoveSavedGameToolStripMenuItem.Size = New System.Drawing.Size(197, 22)
+        Me.RemoveSavedGameToolStripMenuItem.Text = "Remove Saved Game ..."
         '
         'ToolStripSeparator1
         '
@@ -246,12 +246,12 @@ Partial Public Class MainFrm
         Me.ExitGameToolStripMenuItem.Size = New System.Drawing.Size(197, 22)
         Me.ExitGameToolStripMenuItem.Text = "Exit Game"
         '
-        'ToolStripMenuItem8
+        'SettingsToolStripMenuItem
         '
-        Me.ToolStripMenuItem8.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.GameSettingsToolStripMenuItem})
-        Me.ToolStripMenuItem8.Name = "ToolStripMenuItem8"
-        Me.ToolStripMenuItem8.Size = New System.Drawing.Size(61, 20)
-        Me.ToolStripMenuItem8.Text = "Settings"
+        Me.SettingsToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.GameSettingsToolStripMenuItem})
+        Me.SettingsToolStripMenuItem.Name = "SettingsToolStripMenuItem"
+        Me.SettingsToolStripMenuItem.Size = New System.Drawing.Size(61, 20)
+        Me.SettingsToolStripMenuItem.Text = "Settings"
         '
         'GameSettingsToolStripMenuItem
         '
@@ -261,40 +261,40 @@ Partial Public Class MainFrm
         '
         'HelpToolStripMenuItem
         '
-        Me.HelpToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.ToolStripMenuItem7, Me.ToolStripMenuItem2, Me.ToolStripMenuItem3, Me.ProfessorFinkelsAgonGameToolStripMenuItem, Me.AboutAgonTheQueensGuardsToolStripMenuItem})
+        Me.HelpToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.ShowRoutesToolStripMenuItem, Me.GameRulesToolStripMenuItem, Me.AboutProfessorFinkelToolStripMenuItem, Me.ProfessorFinkelsTablanGameToolStripMenuItem, Me.AboutTablanToolStripMenuItem})
         Me.HelpToolStripMenuItem.Name = "HelpToolStripMenuItem"
         Me.HelpToolStripMenuItem.Size = New System.Drawing.Size(44, 20)
         Me.HelpToolStripMenuItem.Text = "Help"
         '
-        'ToolStripMenuItem7
+        'ShowRoutesToolStripMenuItem
         '
-        Me.ToolStripMenuItem7.Name = "ToolStripMenuItem7"
-        Me.ToolStripMenuItem7.Size = New System.Drawing.Size(280, 22)
-        Me.ToolStripMenuItem7.Text = "Show Routes ..."
+        Me.ShowRoutesToolStripMenuItem.Name = "ShowRoutesToolStripMenuItem"
+        Me.ShowRoutesToolStripMenuItem.Size = New System.Drawing.Size(280, 22)
+        Me.ShowRoutesToolStripMenuItem.Text = "Show Routes ..."
         '
-        'ToolStripMenuItem2
+        'GameRulesToolStripMenuItem
         '
-        Me.ToolStripMenuItem2.Name = "ToolStripMenuItem2"
-        Me.ToolStripMenuItem2.Size = New System.Drawing.Size(280, 22)
-        Me.ToolStripMenuItem2.Text = "Game Rules ..."
+        Me.GameRulesToolStripMenuItem.Name = "GameRulesToolStripMenuItem"
+        Me.GameRulesToolStripMenuItem.Size = New System.Drawing.Size(280, 22)
+        Me.GameRulesToolStripMenuItem.Text = "Game Rules ..."
         '
-        'ToolStripMenuItem3
+        'AboutProfessorFinkelToolStripMenuItem
         '
-        Me.ToolStripMenuItem3.Name = "ToolStripMenuItem3"
-        Me.ToolStripMenuItem3.Size = New System.Drawing.Size(280, 22)
-        Me.ToolStripMenuItem3.Text = "About Professor Irving Finkel ..."
+        Me.AboutProfessorFinkelToolStripMenuItem.Name = "AboutProfessorFinkelToolStripMenuItem"
+        Me.AboutProfessorFinkelToolStripMenuItem.Size = New System.Drawing.Size(280, 22)
+        Me.AboutProfessorFinkelToolStripMenuItem.Text = "About Professor Irving Finkel ..."
         '
-        'ProfessorFinkelsAgonGameToolStripMenuItem
+        'ProfessorFinkelsTablanGameToolStripMenuItem
         '
-        Me.ProfessorFinkelsAgonGameToolStripMenuItem.Name = "ProfessorFinkelsAgonGameToolStripMenuItem"
-        Me.ProfessorFinkelsAgonGameToolStripMenuItem.Size = New System.Drawing.Size(280, 22)
-        Me.ProfessorFinkelsAgonGameToolStripMenuItem.Text = "Professor Finkel's Tablan Game (PDF) ..."
+        Me.ProfessorFinkelsTablanGameToolStripMenuItem.Name = "ProfessorFinkelsTablanGameToolStripMenuItem"
+        Me.ProfessorFinkelsTablanGameToolStripMenuItem.Size = New System.Drawing.Size(280, 22)
+        Me.ProfessorFinkelsTablanGameToolStripMenuItem.Text = "Professor Finkel's Tablan Game (PDF) ..."
         '
-        'AboutAgonTheQueensGuardsToolStripMenuItem
+        'AboutTablanToolStripMenuItem
         '
-        Me.AboutAgonTheQueensGuardsToolStripMenuItem.Name = "AboutAgonTheQueensGuardsToolStripMenuItem"
-        Me.AboutAgonTheQueensGuardsToolStripMenuItem.Size = New System.Drawing.Size(280, 22)
-        Me.AboutAgonTheQueensGuardsToolStripMenuItem.Text = "About Tablan ..."
+        Me.AboutTablanToolStripMenuItem.Name = "AboutTablanToolStripMenuItem"
+        Me.AboutTablanToolStripMenuItem.Size = New System.Drawing.Size(280, 22)
+        Me.AboutTablanToolStripMenuItem.Text = "About Tablan ..."
         '
         'Timer
         '

@@ -7,7 +7,7 @@ Public Class HelpTests
     <Fact>
     Public Sub Routes_opens_beside_the_board_with_its_picture()
         Play(Sub()
-                 Board.ToolStripMenuItem7.PerformClick()
+                 Board.ShowRoutesToolStripMenuItem.PerformClick()
                  Dim routes = Global.Tablan.My.Forms.Routes
                  Assert.True(routes.Visible)
                  Assert.NotNull(routes.pic_routes.Image)
@@ -18,7 +18,7 @@ Public Class HelpTests
 
     <Fact>
     Public Sub About_Tablan_shows_the_program_title_version_and_description()
-        Play(Sub() Board.AboutAgonTheQueensGuardsToolStripMenuItem.PerformClick(),
+        Play(Sub() Board.AboutTablanToolStripMenuItem.PerformClick(),
              Sub(dialog)
                  Dim about = DirectCast(dialog, frmAbout)
                  Dim info = Global.Tablan.My.Application.Info
@@ -30,7 +30,7 @@ Public Class HelpTests
 
     <Fact>
     Public Sub About_Professor_Finkel_opens_and_OK_closes_it()
-        Play(Sub() Board.ToolStripMenuItem3.PerformClick(),
+        Play(Sub() Board.AboutProfessorFinkelToolStripMenuItem.PerformClick(),
              Sub(dialog)
                  DirectCast(dialog, Finkel).btn_ok.PerformClick()
                  Assert.False(dialog.Visible)
@@ -41,7 +41,7 @@ Public Class HelpTests
     Public Sub Finkels_article_missing_from_the_program_folder_is_reported()
         ' Under the test runner the program folder is the runner's, which holds no tablan.pdf.
         Play(Sub()
-                 Board.ProfessorFinkelsAgonGameToolStripMenuItem.PerformClick()
+                 Board.ProfessorFinkelsTablanGameToolStripMenuItem.PerformClick()
                  Assert.Equal("The game says:: PDF file not found", Boxes.Single())
              End Sub, Answer(DialogResult.OK))
     End Sub
