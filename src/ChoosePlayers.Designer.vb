@@ -32,14 +32,14 @@ Partial Class ChoosePlayers
         Me.lbl_alias = New System.Windows.Forms.Label()
         Me.Label3 = New System.Windows.Forms.Label()
         Me.Label2 = New System.Windows.Forms.Label()
-        Me.cmb_yellow = New System.Windows.Forms.ComboBox()
+        Me.cmb_silver = New System.Windows.Forms.ComboBox()
         Me.txt_alias_player2 = New System.Windows.Forms.TextBox()
         Me.txt_alias_player1 = New System.Windows.Forms.TextBox()
         Me.btn_cancel = New System.Windows.Forms.Button()
         Me.btn_ok = New System.Windows.Forms.Button()
         Me.pb_silver = New System.Windows.Forms.PictureBox()
         Me.pb_gold = New System.Windows.Forms.PictureBox()
-        Me.cmb_red = New System.Windows.Forms.ComboBox()
+        Me.cmb_gold = New System.Windows.Forms.ComboBox()
         Me.chk_option = New System.Windows.Forms.CheckBox()
         Me.GroupBox1 = New System.Windows.Forms.GroupBox()
         Me.Label7 = New System.Windows.Forms.Label()
@@ -128,15 +128,15 @@ Partial Class ChoosePlayers
         Me.Label2.Size = New System.Drawing.Size(415, 1)
         Me.Label2.TabIndex = 41
         '
-        'cmb_yellow
+        'cmb_silver
         '
-        Me.cmb_yellow.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
-        Me.cmb_yellow.FormattingEnabled = True
-        Me.cmb_yellow.Items.AddRange(New Object() {"Human Opponent", "Computer Opponent"})
-        Me.cmb_yellow.Location = New System.Drawing.Point(160, 149)
-        Me.cmb_yellow.Name = "cmb_yellow"
-        Me.cmb_yellow.Size = New System.Drawing.Size(152, 21)
-        Me.cmb_yellow.TabIndex = 40
+        Me.cmb_silver.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
+        Me.cmb_silver.FormattingEnabled = True
+        Me.cmb_silver.Items.AddRange(New Object() {"Human Opponent", "Computer Opponent"})
+        Me.cmb_silver.Location = New System.Drawing.Point(160, 149)
+        Me.cmb_silver.Name = "cmb_silver"
+        Me.cmb_silver.Size = New System.Drawing.Size(152, 21)
+        Me.cmb_silver.TabIndex = 40
         '
         'txt_alias_player2
         '
@@ -194,17 +194,17 @@ Partial Class ChoosePlayers
         Me.pb_gold.TabIndex = 52
         Me.pb_gold.TabStop = False
         '
-        'cmb_red
+        'cmb_gold
         '
-        Me.cmb_red.BackColor = System.Drawing.SystemColors.Window
-        Me.cmb_red.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
-        Me.cmb_red.ForeColor = System.Drawing.Color.Black
-        Me.cmb_red.FormattingEnabled = True
-        Me.cmb_red.Items.AddRange(New Object() {"Human Opponent", "Computer Opponent"})
-        Me.cmb_red.Location = New System.Drawing.Point(162, 57)
-        Me.cmb_red.Name = "cmb_red"
-        Me.cmb_red.Size = New System.Drawing.Size(152, 21)
-        Me.cmb_red.TabIndex = 54
+        Me.cmb_gold.BackColor = System.Drawing.SystemColors.Window
+        Me.cmb_gold.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
+        Me.cmb_gold.ForeColor = System.Drawing.Color.Black
+        Me.cmb_gold.FormattingEnabled = True
+        Me.cmb_gold.Items.AddRange(New Object() {"Human Opponent", "Computer Opponent"})
+        Me.cmb_gold.Location = New System.Drawing.Point(162, 57)
+        Me.cmb_gold.Name = "cmb_gold"
+        Me.cmb_gold.Size = New System.Drawing.Size(152, 21)
+        Me.cmb_gold.TabIndex = 54
         '
         'chk_option
         '
@@ -245,7 +245,7 @@ Partial Class ChoosePlayers
         Me.ControlBox = False
         Me.Controls.Add(Me.Label7)
         Me.Controls.Add(Me.GroupBox1)
-        Me.Controls.Add(Me.cmb_red)
+        Me.Controls.Add(Me.cmb_gold)
         Me.Controls.Add(Me.pb_silver)
         Me.Controls.Add(Me.pb_gold)
         Me.Controls.Add(Me.Label6)
@@ -257,7 +257,7 @@ Partial Class ChoosePlayers
         Me.Controls.Add(Me.lbl_alias)
         Me.Controls.Add(Me.Label3)
         Me.Controls.Add(Me.Label2)
-        Me.Controls.Add(Me.cmb_yellow)
+        Me.Controls.Add(Me.cmb_silver)
         Me.Controls.Add(Me.txt_alias_player2)
         Me.Controls.Add(Me.txt_alias_player1)
         Me.Controls.Add(Me.btn_cancel)
@@ -283,14 +283,14 @@ Partial Class ChoosePlayers
     Friend WithEvents lbl_alias As System.Windows.Forms.Label
     Friend WithEvents Label3 As System.Windows.Forms.Label
     Friend WithEvents Label2 As System.Windows.Forms.Label
-    Friend WithEvents cmb_yellow As System.Windows.Forms.ComboBox
+    Friend WithEvents cmb_silver As System.Windows.Forms.ComboBox
     Friend WithEvents txt_alias_player2 As System.Windows.Forms.TextBox
     Friend WithEvents txt_alias_player1 As System.Windows.Forms.TextBox
     Friend WithEvents btn_cancel As System.Windows.Forms.Button
     Friend WithEvents btn_ok As System.Windows.Forms.Button
     Friend WithEvents pb_silver As System.Windows.Forms.PictureBox
     Friend WithEvents pb_gold As System.Windows.Forms.PictureBox
-    Friend WithEvents cmb_red As System.Windows.Forms.ComboBox
+    Friend WithEvents cmb_gold As System.Windows.Forms.ComboBox
     Friend WithEvents chk_option As System.Windows.Forms.CheckBox
     Friend WithEvents GroupBox1 As System.Windows.Forms.GroupBox
     Friend WithEvents Label7 As System.Windows.Forms.Label

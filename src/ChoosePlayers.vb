@@ -19,14 +19,14 @@ Public Class ChoosePlayers
         'spelers type
         If PlayerSequence(0).MyTypeOfPlayer = "Human Opponent" Then
             ' Any type other than "Human Opponent" selects index 1, the computer entry.
-            cmb_red.SelectedIndex = 0
+            cmb_gold.SelectedIndex = 0
         Else
-            cmb_red.SelectedIndex = 1
+            cmb_gold.SelectedIndex = 1
         End If
         If PlayerSequence(1).MyTypeOfPlayer = "Human Opponent" Then
-            cmb_yellow.SelectedIndex = 0
+            cmb_silver.SelectedIndex = 0
         Else
-            cmb_yellow.SelectedIndex = 1
+            cmb_silver.SelectedIndex = 1
         End If
 
         'spelers names
@@ -45,9 +45,9 @@ Public Class ChoosePlayers
         PlayerSequence(0).myAlias = txt_alias_player1.Text
         ' The combo text is stored, so it must match the "Human Opponent" string compared when
         ' loading.
-        PlayerSequence(0).MyTypeOfPlayer = cmb_red.Text
+        PlayerSequence(0).MyTypeOfPlayer = cmb_gold.Text
         PlayerSequence(1).myAlias = txt_alias_player2.Text
-        PlayerSequence(1).MyTypeOfPlayer = cmb_yellow.Text
+        PlayerSequence(1).MyTypeOfPlayer = cmb_silver.Text
 
 
         Me.Close()

@@ -36,9 +36,9 @@ Public Class GameTests
              Sub(dialog)
                  Dim choose = DirectCast(dialog, ChoosePlayers)
                  choose.txt_alias_player1.Text = "Ann"
-                 choose.cmb_red.SelectedIndex = 0
+                 choose.cmb_gold.SelectedIndex = 0
                  choose.txt_alias_player2.Text = "Bob"
-                 choose.cmb_yellow.SelectedIndex = 1
+                 choose.cmb_silver.SelectedIndex = 1
                  choose.chk_option.Checked = True
                  choose.btn_ok.PerformClick()
              End Sub)
