@@ -268,22 +268,22 @@ Partial Public Class MainFrm
     End Sub
 
     Private Sub c_s22_g34_DragEnter(sender As Object, e As DragEventArgs) Handles c_s22_g34.DragEnter
-        ' CType throws InvalidCastException if the sender is not a PictureBox.
-        Dim board As PictureBox = CType(sender, PictureBox)
-        DoBoardDragEnter(sender, e, board)
+        ' Assigning sender to a PictureBox throws InvalidCastException if it is not one.
+        Dim Target As PictureBox = sender
+        DoBoardDragEnter(sender, e, Target)
     End Sub
 
 
     ''' <summary>
-    ''' PawnSilver is the PictureBox carried in the drag data, and PawnGold is the square that got
-    ''' the drop. GetData returns Nothing when the data holds no PictureBox.
+    ''' Source is the PictureBox carried in the drag data, and Target is the square that got the
+    ''' drop. GetData returns Nothing when the data holds no PictureBox.
     ''' </summary>
     Private Sub c_s22_g34_DragDrop(sender As Object, e As DragEventArgs) Handles c_s22_g34.DragDrop
-        Dim PawnSilver, PawnGold As PictureBox
-        PawnSilver = CType(e.Data.GetData(GetType(PictureBox)), PictureBox)
-        PawnGold = CType(sender, PictureBox)
+        Dim Source, Target As PictureBox
+        Source = e.Data.GetData(GetType(PictureBox))
+        Target = sender
 
-        DoBoardDragDrop(sender, e, PawnSilver, PawnGold)
+        DoBoardDragDrop(sender, e, Source, Target)
     End Sub
 
     Private Sub c_s22_g34_MouseMove(sender As Object, e As MouseEventArgs) Handles c_s22_g34.MouseMove
@@ -301,17 +301,17 @@ Partial Public Class MainFrm
 
 
     Private Sub c_s23_g35_DragEnter(sender As Object, e As DragEventArgs) Handles c_s23_g35.DragEnter
-        Dim board As PictureBox = CType(sender, PictureBox)
-        DoBoardDragEnter(sender, e, board)
+        Dim Target As PictureBox = sender
+        DoBoardDragEnter(sender, e, Target)
     End Sub
 
 
     Private Sub c_s23_g35_DragDrop(sender As Object, e As DragEventArgs) Handles c_s23_g35.DragDrop
-        Dim pawnSilver, pawnGold As PictureBox
-        pawnSilver = CType(e.Data.GetData(GetType(PictureBox)), PictureBox)
-        pawnGold = CType(sender, PictureBox)
+        Dim Source, Target As PictureBox
+        Source = e.Data.GetData(GetType(PictureBox))
+        Target = sender
 
-        DoBoardDragDrop(sender, e, pawnSilver, pawnGold)
+        DoBoardDragDrop(sender, e, Source, Target)
     End Sub
 
 
@@ -331,17 +331,17 @@ Partial Public Class MainFrm
 
 
     Private Sub c_s24_g36_DragEnter(sender As Object, e As DragEventArgs) Handles c_s24_g36.DragEnter
-        Dim board As PictureBox = CType(sender, PictureBox)
-        DoBoardDragEnter(sender, e, board)
+        Dim Target As PictureBox = sender
+        DoBoardDragEnter(sender, e, Target)
     End Sub
 
 
     Private Sub c_s24_g36_DragDrop(sender As Object, e As DragEventArgs) Handles c_s24_g36.DragDrop
-        Dim pawnSilver, pawnGold As PictureBox
-        pawnSilver = CType(e.Data.GetData(GetType(PictureBox)), PictureBox)
-        pawnGold = CType(sender, PictureBox)
+        Dim Source, Target As PictureBox
+        Source = e.Data.GetData(GetType(PictureBox))
+        Target = sender
 
-        DoBoardDragDrop(sender, e, pawnSilver, pawnGold)
+        DoBoardDragDrop(sender, e, Source, Target)
     End Sub
 
 
@@ -360,16 +360,16 @@ Partial Public Class MainFrm
 
 
     Private Sub c_s14_g26_DragEnter(sender As Object, e As DragEventArgs) Handles c_s14_g26.DragEnter
-        Dim board As PictureBox = CType(sender, PictureBox)
-        DoBoardDragEnter(sender, e, board)
+        Dim Target As PictureBox = sender
+        DoBoardDragEnter(sender, e, Target)
     End Sub
 
 
     Private Sub c_s14_g26_DragDrop(sender As Object, e As DragEventArgs) Handles c_s14_g26.DragDrop
-        Dim PawnSilver, PawnGold As PictureBox
-        PawnSilver = CType(e.Data.GetData(GetType(PictureBox)), PictureBox)
-        PawnGold = CType(sender, PictureBox)
-        DoBoardDragDrop(sender, e, PawnSilver, PawnGold)
+        Dim Source, Target As PictureBox
+        Source = e.Data.GetData(GetType(PictureBox))
+        Target = sender
+        DoBoardDragDrop(sender, e, Source, Target)
     End Sub
 
 
@@ -389,16 +389,16 @@ Partial Public Class MainFrm
 
 
     Private Sub c_s15_g27_DragEnter(sender As Object, e As DragEventArgs) Handles c_s15_g27.DragEnter
-        Dim board As PictureBox = CType(sender, PictureBox)
-        DoBoardDragEnter(sender, e, board)
+        Dim Target As PictureBox = sender
+        DoBoardDragEnter(sender, e, Target)
     End Sub
 
 
     Private Sub c_s15_g27_DragDrop(sender As Object, e As DragEventArgs) Handles c_s15_g27.DragDrop
-        Dim PawnSilver, PawnGold As PictureBox
-        PawnSilver = CType(e.Data.GetData(GetType(PictureBox)), PictureBox)
-        PawnGold = CType(sender, PictureBox)
-        DoBoardDragDrop(sender, e, PawnSilver, PawnGold)
+        Dim Source, Target As PictureBox
+        Source = e.Data.GetData(GetType(PictureBox))
+        Target = sender
+        DoBoardDragDrop(sender, e, Source, Target)
     End Sub
 
 
@@ -418,17 +418,17 @@ Partial Public Class MainFrm
 
 
     Private Sub c_s16_g28_DragEnter(sender As Object, e As DragEventArgs) Handles c_s16_g28.DragEnter
-        Dim board As PictureBox = CType(sender, PictureBox)
-        DoBoardDragEnter(sender, e, board)
+        Dim Target As PictureBox = sender
+        DoBoardDragEnter(sender, e, Target)
     End Sub
 
 
     Private Sub c_s16_g28_DragDrop(sender As Object, e As DragEventArgs) Handles c_s16_g28.DragDrop
-        Dim PawnSilver, PawnGold As PictureBox
-        PawnSilver = CType(e.Data.GetData(GetType(PictureBox)), PictureBox)
-        PawnGold = CType(sender, PictureBox)
+        Dim Source, Target As PictureBox
+        Source = e.Data.GetData(GetType(PictureBox))
+        Target = sender
 
-        DoBoardDragDrop(sender, e, PawnSilver, PawnGold)
+        DoBoardDragDrop(sender, e, Source, Target)
     End Sub
 
 
@@ -448,17 +448,17 @@ Partial Public Class MainFrm
 
 
     Private Sub c_s17_g29_DragEnter(sender As Object, e As DragEventArgs) Handles c_s17_g29.DragEnter
-        Dim board As PictureBox = CType(sender, PictureBox)
-        DoBoardDragEnter(sender, e, board)
+        Dim Target As PictureBox = sender
+        DoBoardDragEnter(sender, e, Target)
     End Sub
 
 
     Private Sub c_s17_g29_DragDrop(sender As Object, e As DragEventArgs) Handles c_s17_g29.DragDrop
-        Dim PawnSilver, PawnGold As PictureBox
-        PawnSilver = CType(e.Data.GetData(GetType(PictureBox)), PictureBox)
-        PawnGold = CType(sender, PictureBox)
+        Dim Source, Target As PictureBox
+        Source = e.Data.GetData(GetType(PictureBox))
+        Target = sender
 
-        DoBoardDragDrop(sender, e, PawnSilver, PawnGold)
+        DoBoardDragDrop(sender, e, Source, Target)
     End Sub
 
 
@@ -478,17 +478,17 @@ Partial Public Class MainFrm
 
 
     Private Sub c_s18_g30_DragEnter(sender As Object, e As DragEventArgs) Handles c_s18_g30.DragEnter
-        Dim board As PictureBox = CType(sender, PictureBox)
-        DoBoardDragEnter(sender, e, board)
+        Dim Target As PictureBox = sender
+        DoBoardDragEnter(sender, e, Target)
     End Sub
 
 
     Private Sub c_s18_g30_DragDrop(sender As Object, e As DragEventArgs) Handles c_s18_g30.DragDrop
-        Dim PawnSilver, PawnGold As PictureBox
-        PawnSilver = CType(e.Data.GetData(GetType(PictureBox)), PictureBox)
-        PawnGold = CType(sender, PictureBox)
+        Dim Source, Target As PictureBox
+        Source = e.Data.GetData(GetType(PictureBox))
+        Target = sender
 
-        DoBoardDragDrop(sender, e, PawnSilver, PawnGold)
+        DoBoardDragDrop(sender, e, Source, Target)
     End Sub
 
 
@@ -508,17 +508,17 @@ Partial Public Class MainFrm
 
 
     Private Sub c_s19_g31_DragEnter(sender As Object, e As DragEventArgs) Handles c_s19_g31.DragEnter
-        Dim board As PictureBox = CType(sender, PictureBox)
-        DoBoardDragEnter(sender, e, board)
+        Dim Target As PictureBox = sender
+        DoBoardDragEnter(sender, e, Target)
     End Sub
 
 
     Private Sub c_s19_g31_DragDrop(sender As Object, e As DragEventArgs) Handles c_s19_g31.DragDrop
-        Dim PawnSilver, PawnGold As PictureBox
-        PawnSilver = CType(e.Data.GetData(GetType(PictureBox)), PictureBox)
-        PawnGold = CType(sender, PictureBox)
+        Dim Source, Target As PictureBox
+        Source = e.Data.GetData(GetType(PictureBox))
+        Target = sender
 
-        DoBoardDragDrop(sender, e, PawnSilver, PawnGold)
+        DoBoardDragDrop(sender, e, Source, Target)
     End Sub
 
 
@@ -538,8 +538,8 @@ Partial Public Class MainFrm
 
 
     Private Sub c_s20_g32_DragEnter(sender As Object, e As DragEventArgs) Handles c_s20_g32.DragEnter
-        Dim board As PictureBox = CType(sender, PictureBox)
-        DoBoardDragEnter(sender, e, board)
+        Dim Target As PictureBox = sender
+        DoBoardDragEnter(sender, e, Target)
     End Sub
 
 End Class

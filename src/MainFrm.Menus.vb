@@ -9,13 +9,12 @@ Partial Public Class MainFrm
     ''' there. A new square needs the same set of handlers.
     ''' </summary>
     Private Sub c_s07_g43_DragDrop(sender As Object, e As DragEventArgs) Handles c_s07_g43.DragDrop
-        ' GetData returns Nothing when the drag holds no PictureBox, and DirectCast passes Nothing
-        ' through, so source can be Nothing.
-        Dim source As PictureBox = DirectCast(e.Data.GetData(GetType(PictureBox)), PictureBox)
-        ' DirectCast throws InvalidCastException if the sender is not a PictureBox. These handlers
+        ' GetData returns Nothing when the drag holds no PictureBox, so Source can be Nothing.
+        Dim Source As PictureBox = e.Data.GetData(GetType(PictureBox))
+        ' Assigning sender throws InvalidCastException if it is not a PictureBox. These handlers
         ' rely on each square being one.
-        Dim destination As PictureBox = DirectCast(sender, PictureBox)
-        DoBoardDragDrop(sender, e, source, destination)
+        Dim Target As PictureBox = sender
+        DoBoardDragDrop(sender, e, Source, Target)
     End Sub
     Private Sub c_s07_g43_MouseMove(sender As Object, e As MouseEventArgs) Handles c_s07_g43.MouseMove
         DoBoardMouseMove(sender, e)
@@ -28,15 +27,15 @@ Partial Public Class MainFrm
     End Sub
 
     Private Sub c_s06_g42_DragEnter(sender As Object, e As DragEventArgs) Handles c_s06_g42.DragEnter
-        ' The square under the cursor is passed as the piece. The dragged data is not read in this
+        ' The square under the cursor is passed as the target. The dragged data is not read in this
         ' handler.
-        Dim piece As PictureBox = DirectCast(sender, PictureBox)
-        DoBoardDragEnter(sender, e, piece)
+        Dim Target As PictureBox = sender
+        DoBoardDragEnter(sender, e, Target)
     End Sub
     Private Sub c_s06_g42_DragDrop(sender As Object, e As DragEventArgs) Handles c_s06_g42.DragDrop
-        Dim source As PictureBox = DirectCast(e.Data.GetData(GetType(PictureBox)), PictureBox)
-        Dim destination As PictureBox = DirectCast(sender, PictureBox)
-        DoBoardDragDrop(sender, e, source, destination)
+        Dim Source As PictureBox = e.Data.GetData(GetType(PictureBox))
+        Dim Target As PictureBox = sender
+        DoBoardDragDrop(sender, e, Source, Target)
     End Sub
     Private Sub c_s06_g42_MouseMove(sender As Object, e As MouseEventArgs) Handles c_s06_g42.MouseMove
         DoBoardMouseMove(sender, e)
@@ -51,13 +50,13 @@ Partial Public Class MainFrm
     End Sub
 
     Private Sub c_s05_g41_DragEnter(sender As Object, e As DragEventArgs) Handles c_s05_g41.DragEnter
-        Dim piece As PictureBox = DirectCast(sender, PictureBox)
-        DoBoardDragEnter(sender, e, piece)
+        Dim Target As PictureBox = sender
+        DoBoardDragEnter(sender, e, Target)
     End Sub
     Private Sub c_s05_g41_DragDrop(sender As Object, e As DragEventArgs) Handles c_s05_g41.DragDrop
-        Dim source As PictureBox = DirectCast(e.Data.GetData(GetType(PictureBox)), PictureBox)
-        Dim destination As PictureBox = DirectCast(sender, PictureBox)
-        DoBoardDragDrop(sender, e, source, destination)
+        Dim Source As PictureBox = e.Data.GetData(GetType(PictureBox))
+        Dim Target As PictureBox = sender
+        DoBoardDragDrop(sender, e, Source, Target)
     End Sub
     Private Sub c_s05_g41_MouseMove(sender As Object, e As MouseEventArgs) Handles c_s05_g41.MouseMove
         DoBoardMouseMove(sender, e)
@@ -72,13 +71,13 @@ Partial Public Class MainFrm
     End Sub
 
     Private Sub c_s04_g40_DragEnter(sender As Object, e As DragEventArgs) Handles c_s04_g40.DragEnter
-        Dim piece As PictureBox = DirectCast(sender, PictureBox)
-        DoBoardDragEnter(sender, e, piece)
+        Dim Target As PictureBox = sender
+        DoBoardDragEnter(sender, e, Target)
     End Sub
     Private Sub c_s04_g40_DragDrop(sender As Object, e As DragEventArgs) Handles c_s04_g40.DragDrop
-        Dim source As PictureBox = DirectCast(e.Data.GetData(GetType(PictureBox)), PictureBox)
-        Dim destination As PictureBox = DirectCast(sender, PictureBox)
-        DoBoardDragDrop(sender, e, source, destination)
+        Dim Source As PictureBox = e.Data.GetData(GetType(PictureBox))
+        Dim Target As PictureBox = sender
+        DoBoardDragDrop(sender, e, Source, Target)
     End Sub
     Private Sub c_s04_g40_MouseMove(sender As Object, e As MouseEventArgs) Handles c_s04_g40.MouseMove
         DoBoardMouseMove(sender, e)
@@ -93,13 +92,13 @@ Partial Public Class MainFrm
     End Sub
 
     Private Sub c_s12_g48_DragEnter(sender As Object, e As DragEventArgs) Handles c_s12_g48.DragEnter
-        Dim piece As PictureBox = DirectCast(sender, PictureBox)
-        DoBoardDragEnter(sender, e, piece)
+        Dim Target As PictureBox = sender
+        DoBoardDragEnter(sender, e, Target)
     End Sub
     Private Sub c_s12_g48_DragDrop(sender As Object, e As DragEventArgs) Handles c_s12_g48.DragDrop
-        Dim source As PictureBox = DirectCast(e.Data.GetData(GetType(PictureBox)), PictureBox)
-        Dim destination As PictureBox = DirectCast(sender, PictureBox)
-        DoBoardDragDrop(sender, e, source, destination)
+        Dim Source As PictureBox = e.Data.GetData(GetType(PictureBox))
+        Dim Target As PictureBox = sender
+        DoBoardDragDrop(sender, e, Source, Target)
     End Sub
     Private Sub c_s12_g48_MouseMove(sender As Object, e As MouseEventArgs) Handles c_s12_g48.MouseMove
         DoBoardMouseMove(sender, e)
@@ -114,13 +113,13 @@ Partial Public Class MainFrm
     End Sub
 
     Private Sub c_s46_g10_DragEnter(sender As Object, e As DragEventArgs) Handles c_s46_g10.DragEnter
-        Dim piece As PictureBox = DirectCast(sender, PictureBox)
-        DoBoardDragEnter(sender, e, piece)
+        Dim Target As PictureBox = sender
+        DoBoardDragEnter(sender, e, Target)
     End Sub
     Private Sub c_s46_g10_DragDrop(sender As Object, e As DragEventArgs) Handles c_s46_g10.DragDrop
-        Dim source As PictureBox = DirectCast(e.Data.GetData(GetType(PictureBox)), PictureBox)
-        Dim destination As PictureBox = DirectCast(sender, PictureBox)
-        DoBoardDragDrop(sender, e, source, destination)
+        Dim Source As PictureBox = e.Data.GetData(GetType(PictureBox))
+        Dim Target As PictureBox = sender
+        DoBoardDragDrop(sender, e, Source, Target)
     End Sub
     Private Sub c_s46_g10_MouseMove(sender As Object, e As MouseEventArgs) Handles c_s46_g10.MouseMove
         DoBoardMouseMove(sender, e)
@@ -135,13 +134,13 @@ Partial Public Class MainFrm
     End Sub
 
     Private Sub c_s47_g11_DragEnter(sender As Object, e As DragEventArgs) Handles c_s47_g11.DragEnter
-        Dim piece As PictureBox = DirectCast(sender, PictureBox)
-        DoBoardDragEnter(sender, e, piece)
+        Dim Target As PictureBox = sender
+        DoBoardDragEnter(sender, e, Target)
     End Sub
     Private Sub c_s47_g11_DragDrop(sender As Object, e As DragEventArgs) Handles c_s47_g11.DragDrop
-        Dim source As PictureBox = DirectCast(e.Data.GetData(GetType(PictureBox)), PictureBox)
-        Dim destination As PictureBox = DirectCast(sender, PictureBox)
-        DoBoardDragDrop(sender, e, source, destination)
+        Dim Source As PictureBox = e.Data.GetData(GetType(PictureBox))
+        Dim Target As PictureBox = sender
+        DoBoardDragDrop(sender, e, Source, Target)
     End Sub
     Private Sub c_s47_g11_MouseMove(sender As Object, e As MouseEventArgs) Handles c_s47_g11.MouseMove
         DoBoardMouseMove(sender, e)
@@ -156,13 +155,13 @@ Partial Public Class MainFrm
     End Sub
 
     Private Sub c_s48_g12_DragEnter(sender As Object, e As DragEventArgs) Handles c_s48_g12.DragEnter
-        Dim piece As PictureBox = DirectCast(sender, PictureBox)
-        DoBoardDragEnter(sender, e, piece)
+        Dim Target As PictureBox = sender
+        DoBoardDragEnter(sender, e, Target)
     End Sub
     Private Sub c_s48_g12_DragDrop(sender As Object, e As DragEventArgs) Handles c_s48_g12.DragDrop
-        Dim source As PictureBox = DirectCast(e.Data.GetData(GetType(PictureBox)), PictureBox)
-        Dim destination As PictureBox = DirectCast(sender, PictureBox)
-        DoBoardDragDrop(sender, e, source, destination)
+        Dim Source As PictureBox = e.Data.GetData(GetType(PictureBox))
+        Dim Target As PictureBox = sender
+        DoBoardDragDrop(sender, e, Source, Target)
     End Sub
     Private Sub c_s48_g12_MouseMove(sender As Object, e As MouseEventArgs) Handles c_s48_g12.MouseMove
         DoBoardMouseMove(sender, e)
@@ -178,13 +177,13 @@ Partial Public Class MainFrm
     End Sub
 
     Private Sub c_s38_g02_DragEnter(sender As Object, e As DragEventArgs) Handles c_s38_g02.DragEnter
-        Dim piece As PictureBox = DirectCast(sender, PictureBox)
-        DoBoardDragEnter(sender, e, piece)
+        Dim Target As PictureBox = sender
+        DoBoardDragEnter(sender, e, Target)
     End Sub
     Private Sub c_s38_g02_DragDrop(sender As Object, e As DragEventArgs) Handles c_s38_g02.DragDrop
-        Dim source As PictureBox = DirectCast(e.Data.GetData(GetType(PictureBox)), PictureBox)
-        Dim destination As PictureBox = DirectCast(sender, PictureBox)
-        DoBoardDragDrop(sender, e, source, destination)
+        Dim Source As PictureBox = e.Data.GetData(GetType(PictureBox))
+        Dim Target As PictureBox = sender
+        DoBoardDragDrop(sender, e, Source, Target)
     End Sub
     Private Sub c_s38_g02_MouseMove(sender As Object, e As MouseEventArgs) Handles c_s38_g02.MouseMove
         DoBoardMouseMove(sender, e)
@@ -199,13 +198,13 @@ Partial Public Class MainFrm
     End Sub
 
     Private Sub c_s39_g03_DragEnter(sender As Object, e As DragEventArgs) Handles c_s39_g03.DragEnter
-        Dim piece As PictureBox = DirectCast(sender, PictureBox)
-        DoBoardDragEnter(sender, e, piece)
+        Dim Target As PictureBox = sender
+        DoBoardDragEnter(sender, e, Target)
     End Sub
     Private Sub c_s39_g03_DragDrop(sender As Object, e As DragEventArgs) Handles c_s39_g03.DragDrop
-        Dim source As PictureBox = DirectCast(e.Data.GetData(GetType(PictureBox)), PictureBox)
-        Dim destination As PictureBox = DirectCast(sender, PictureBox)
-        DoBoardDragDrop(sender, e, source, destination)
+        Dim Source As PictureBox = e.Data.GetData(GetType(PictureBox))
+        Dim Target As PictureBox = sender
+        DoBoardDragDrop(sender, e, Source, Target)
     End Sub
     Private Sub c_s39_g03_MouseMove(sender As Object, e As MouseEventArgs) Handles c_s39_g03.MouseMove
         DoBoardMouseMove(sender, e)
@@ -220,13 +219,13 @@ Partial Public Class MainFrm
     End Sub
 
     Private Sub c_s40_g04_DragEnter(sender As Object, e As DragEventArgs) Handles c_s40_g04.DragEnter
-        Dim piece As PictureBox = DirectCast(sender, PictureBox)
-        DoBoardDragEnter(sender, e, piece)
+        Dim Target As PictureBox = sender
+        DoBoardDragEnter(sender, e, Target)
     End Sub
     Private Sub c_s40_g04_DragDrop(sender As Object, e As DragEventArgs) Handles c_s40_g04.DragDrop
-        Dim source As PictureBox = DirectCast(e.Data.GetData(GetType(PictureBox)), PictureBox)
-        Dim destination As PictureBox = DirectCast(sender, PictureBox)
-        DoBoardDragDrop(sender, e, source, destination)
+        Dim Source As PictureBox = e.Data.GetData(GetType(PictureBox))
+        Dim Target As PictureBox = sender
+        DoBoardDragDrop(sender, e, Source, Target)
     End Sub
     Private Sub c_s40_g04_MouseMove(sender As Object, e As MouseEventArgs) Handles c_s40_g04.MouseMove
         DoBoardMouseMove(sender, e)
@@ -240,13 +239,13 @@ Partial Public Class MainFrm
         DoBoardMouseUp(sender, e)
     End Sub
     Private Sub c_s41_g05_DragEnter(sender As Object, e As DragEventArgs) Handles c_s41_g05.DragEnter
-        Dim piece As PictureBox = DirectCast(sender, PictureBox)
-        DoBoardDragEnter(sender, e, piece)
+        Dim Target As PictureBox = sender
+        DoBoardDragEnter(sender, e, Target)
     End Sub
     Private Sub c_s41_g05_DragDrop(sender As Object, e As DragEventArgs) Handles c_s41_g05.DragDrop
-        Dim source As PictureBox = DirectCast(e.Data.GetData(GetType(PictureBox)), PictureBox)
-        Dim destination As PictureBox = DirectCast(sender, PictureBox)
-        DoBoardDragDrop(sender, e, source, destination)
+        Dim Source As PictureBox = e.Data.GetData(GetType(PictureBox))
+        Dim Target As PictureBox = sender
+        DoBoardDragDrop(sender, e, Source, Target)
     End Sub
     Private Sub c_s41_g05_MouseMove(sender As Object, e As MouseEventArgs) Handles c_s41_g05.MouseMove
         DoBoardMouseMove(sender, e)
@@ -261,13 +260,13 @@ Partial Public Class MainFrm
     End Sub
 
     Private Sub c_s42_g06_DragEnter(sender As Object, e As DragEventArgs) Handles c_s42_g06.DragEnter
-        Dim piece As PictureBox = DirectCast(sender, PictureBox)
-        DoBoardDragEnter(sender, e, piece)
+        Dim Target As PictureBox = sender
+        DoBoardDragEnter(sender, e, Target)
     End Sub
     Private Sub c_s42_g06_DragDrop(sender As Object, e As DragEventArgs) Handles c_s42_g06.DragDrop
-        Dim source As PictureBox = DirectCast(e.Data.GetData(GetType(PictureBox)), PictureBox)
-        Dim destination As PictureBox = DirectCast(sender, PictureBox)
-        DoBoardDragDrop(sender, e, source, destination)
+        Dim Source As PictureBox = e.Data.GetData(GetType(PictureBox))
+        Dim Target As PictureBox = sender
+        DoBoardDragDrop(sender, e, Source, Target)
     End Sub
     Private Sub c_s42_g06_MouseMove(sender As Object, e As MouseEventArgs) Handles c_s42_g06.MouseMove
         DoBoardMouseMove(sender, e)
@@ -282,13 +281,13 @@ Partial Public Class MainFrm
     End Sub
 
     Private Sub c_s43_g07_DragEnter(sender As Object, e As DragEventArgs) Handles c_s43_g07.DragEnter
-        Dim piece As PictureBox = DirectCast(sender, PictureBox)
-        DoBoardDragEnter(sender, e, piece)
+        Dim Target As PictureBox = sender
+        DoBoardDragEnter(sender, e, Target)
     End Sub
     Private Sub c_s43_g07_DragDrop(sender As Object, e As DragEventArgs) Handles c_s43_g07.DragDrop
-        Dim source As PictureBox = DirectCast(e.Data.GetData(GetType(PictureBox)), PictureBox)
-        Dim destination As PictureBox = DirectCast(sender, PictureBox)
-        DoBoardDragDrop(sender, e, source, destination)
+        Dim Source As PictureBox = e.Data.GetData(GetType(PictureBox))
+        Dim Target As PictureBox = sender
+        DoBoardDragDrop(sender, e, Source, Target)
     End Sub
     Private Sub c_s43_g07_MouseMove(sender As Object, e As MouseEventArgs) Handles c_s43_g07.MouseMove
         DoBoardMouseMove(sender, e)
@@ -303,13 +302,13 @@ Partial Public Class MainFrm
     End Sub
 
     Private Sub c_s44_g08_DragEnter(sender As Object, e As DragEventArgs) Handles c_s44_g08.DragEnter
-        Dim piece As PictureBox = DirectCast(sender, PictureBox)
-        DoBoardDragEnter(sender, e, piece)
+        Dim Target As PictureBox = sender
+        DoBoardDragEnter(sender, e, Target)
     End Sub
     Private Sub c_s44_g08_DragDrop(sender As Object, e As DragEventArgs) Handles c_s44_g08.DragDrop
-        Dim source As PictureBox = DirectCast(e.Data.GetData(GetType(PictureBox)), PictureBox)
-        Dim destination As PictureBox = DirectCast(sender, PictureBox)
-        DoBoardDragDrop(sender, e, source, destination)
+        Dim Source As PictureBox = e.Data.GetData(GetType(PictureBox))
+        Dim Target As PictureBox = sender
+        DoBoardDragDrop(sender, e, Source, Target)
     End Sub
     Private Sub c_s44_g08_MouseMove(sender As Object, e As MouseEventArgs) Handles c_s44_g08.MouseMove
         DoBoardMouseMove(sender, e)
@@ -324,13 +323,13 @@ Partial Public Class MainFrm
     End Sub
 
     Private Sub c_s45_g09_DragEnter(sender As Object, e As DragEventArgs) Handles c_s45_g09.DragEnter
-        Dim piece As PictureBox = DirectCast(sender, PictureBox)
-        DoBoardDragEnter(sender, e, piece)
+        Dim Target As PictureBox = sender
+        DoBoardDragEnter(sender, e, Target)
     End Sub
     Private Sub c_s45_g09_DragDrop(sender As Object, e As DragEventArgs) Handles c_s45_g09.DragDrop
-        Dim source As PictureBox = DirectCast(e.Data.GetData(GetType(PictureBox)), PictureBox)
-        Dim destination As PictureBox = DirectCast(sender, PictureBox)
-        DoBoardDragDrop(sender, e, source, destination)
+        Dim Source As PictureBox = e.Data.GetData(GetType(PictureBox))
+        Dim Target As PictureBox = sender
+        DoBoardDragDrop(sender, e, Source, Target)
     End Sub
     Private Sub c_s45_g09_MouseMove(sender As Object, e As MouseEventArgs) Handles c_s45_g09.MouseMove
         DoBoardMouseMove(sender, e)
@@ -346,13 +345,13 @@ Partial Public Class MainFrm
     End Sub
 
     Private Sub c_s37_g01_DragEnter(sender As Object, e As DragEventArgs) Handles c_s37_g01.DragEnter
-        Dim piece As PictureBox = DirectCast(sender, PictureBox)
-        DoBoardDragEnter(sender, e, piece)
+        Dim Target As PictureBox = sender
+        DoBoardDragEnter(sender, e, Target)
     End Sub
     Private Sub c_s37_g01_DragDrop(sender As Object, e As DragEventArgs) Handles c_s37_g01.DragDrop
-        Dim source As PictureBox = DirectCast(e.Data.GetData(GetType(PictureBox)), PictureBox)
-        Dim destination As PictureBox = DirectCast(sender, PictureBox)
-        DoBoardDragDrop(sender, e, source, destination)
+        Dim Source As PictureBox = e.Data.GetData(GetType(PictureBox))
+        Dim Target As PictureBox = sender
+        DoBoardDragDrop(sender, e, Source, Target)
     End Sub
     Private Sub c_s37_g01_MouseMove(sender As Object, e As MouseEventArgs) Handles c_s37_g01.MouseMove
         DoBoardMouseMove(sender, e)
