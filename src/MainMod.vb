@@ -715,24 +715,24 @@ Module MainMod
                 ' Comb sort in descending Profit order. The gap shrinks by 1.3 down to 1, and
                 ' sorting stops after a gap-1 pass with no swaps. With 7 entries the gaps are 4,
                 ' 3, 2, 1. Equal profits keep no guaranteed order.
-                Dim m As Long = PossibleMoves.Length - 1
+                Dim Gap As Long = PossibleMoves.Length - 1
                 Dim Counter As Integer
                 Dim tmp As PossibleMovesRecord
-                Dim PresentOrThreatFuture As Long
+                Dim CompareInx As Long
                 Do
-                    m = Int(m / 1.3)
-                    If m < 1 Then m = 1
+                    Gap = Int(Gap / 1.3)
+                    If Gap < 1 Then Gap = 1
                     Counter = 0
-                    For i = 0 To PossibleMoves.Length - 1 - m
-                        PresentOrThreatFuture = i + m
-                        If PossibleMoves(i).Profit < PossibleMoves(PresentOrThreatFuture).Profit Then
+                    For i = 0 To PossibleMoves.Length - 1 - Gap
+                        CompareInx = i + Gap
+                        If PossibleMoves(i).Profit < PossibleMoves(CompareInx).Profit Then
                             tmp = PossibleMoves(i)
-                            PossibleMoves(i) = PossibleMoves(PresentOrThreatFuture)
-                            PossibleMoves(PresentOrThreatFuture) = tmp
+                            PossibleMoves(i) = PossibleMoves(CompareInx)
+                            PossibleMoves(CompareInx) = tmp
                             Counter += 1
                         End If
                     Next
-                Loop Until Counter = 0 And m = 1
+                Loop Until Counter = 0 And Gap = 1
             End If
         End If
     End Sub
@@ -1089,25 +1089,25 @@ NextOccurrence:
             If PossibleMoves.Length > 1 Then
                 ' Same comb sort as in GetHalfScorePossibilities. The computer plays whichever
                 ' entry ends at index 0.
-                Dim m As Long = PossibleMoves.Length - 1
+                Dim Gap As Long = PossibleMoves.Length - 1
                 Dim Counter As Integer
                 Dim tmp As PossibleMovesRecord
-                Dim PresentOrThreatFuture As Long
+                Dim CompareInx As Long
                 Do
-                    m = Int(m / 1.3)
-                    If m < 1 Then m = 1
+                    Gap = Int(Gap / 1.3)
+                    If Gap < 1 Then Gap = 1
 
                     Counter = 0
-                    For i = 0 To PossibleMoves.Length - 1 - m
-                        PresentOrThreatFuture = i + m
-                        If PossibleMoves(i).Profit < PossibleMoves(PresentOrThreatFuture).Profit Then
+                    For i = 0 To PossibleMoves.Length - 1 - Gap
+                        CompareInx = i + Gap
+                        If PossibleMoves(i).Profit < PossibleMoves(CompareInx).Profit Then
                             tmp = PossibleMoves(i)
-                            PossibleMoves(i) = PossibleMoves(PresentOrThreatFuture)
-                            PossibleMoves(PresentOrThreatFuture) = tmp
+                            PossibleMoves(i) = PossibleMoves(CompareInx)
+                            PossibleMoves(CompareInx) = tmp
                             Counter += 1
                         End If
                     Next
-                Loop Until Counter = 0 And m = 1
+                Loop Until Counter = 0 And Gap = 1
             End If
         End If
 
