@@ -51,10 +51,9 @@ Public Class Restoregame
         Cursor = Cursors.AppStarting
         Dim result As Boolean = False
         Dim sqlstmt As String = ""
-        Dim imghulp As Integer = 0
-        Dim aler As Integer = 0
+        Dim FrontCount As Integer = 0
+        Dim BackCount As Integer = 0
         Dim hlpscore As Integer = 0
-        Dim hlpremaining As Integer = 0
 
         Meld("Step 1: Resetting Game Board")
         GameStage = "SetUp"
@@ -109,51 +108,51 @@ Public Class Restoregame
         End If
         'is a stick up or is it down              
         If SaveGameArray(0).Stick1 = 0 Then
-            ' aler counts the sticks saved as 0 (back shown) and imghulp counts the rest (front
-            ' shown). Each stick's Tag keeps the same 0/1 value.
-            aler = aler + 1
+            ' BackCount counts the sticks saved as 0 (back shown) and FrontCount counts the rest
+            ' (front shown). Each stick's Tag keeps the same 0/1 value.
+            BackCount = BackCount + 1
             MainFrm.stick1.Image = My.Forms.Graphics.stick_back.Image
             MainFrm.stick1.Tag = "0"
         Else
-            imghulp = imghulp + 1
+            FrontCount = FrontCount + 1
             MainFrm.stick1.Image = My.Forms.Graphics.stick_front.Image
             MainFrm.stick1.Tag = "1"
         End If
         If SaveGameArray(0).Stick2 = 0 Then
-            aler = aler + 1
+            BackCount = BackCount + 1
             MainFrm.stick2.Image = My.Forms.Graphics.stick_back.Image
             MainFrm.stick2.Tag = "0"
         Else
-            imghulp = imghulp + 1
+            FrontCount = FrontCount + 1
             MainFrm.stick2.Image = My.Forms.Graphics.stick_front.Image
             MainFrm.stick2.Tag = "1"
         End If
         If SaveGameArray(0).Stick3 = 0 Then
-            aler = aler + 1
+            BackCount = BackCount + 1
             MainFrm.stick3.Image = My.Forms.Graphics.stick_back.Image
             MainFrm.stick3.Tag = "0"
         Else
-            imghulp = imghulp + 1
+            FrontCount = FrontCount + 1
             MainFrm.stick3.Image = My.Forms.Graphics.stick_front.Image
             MainFrm.stick3.Tag = "1"
         End If
         If SaveGameArray(0).Stick4 = 0 Then
-            aler = aler + 1
+            BackCount = BackCount + 1
             MainFrm.stick4.Image = My.Forms.Graphics.stick_back.Image
             MainFrm.stick4.Tag = "0"
         Else
-            imghulp = imghulp + 1
+            FrontCount = FrontCount + 1
             MainFrm.stick4.Image = My.Forms.Graphics.stick_front.Image
             MainFrm.stick4.Tag = "1"
         End If
         ' Score rule: one stick down scores 2, all four down score 8, all four up score 12, and
-        ' any other mix scores 0. For example, sticks 0,1,1,1 give aler=1 and a score of 2, while
-        ' 0,0,1,1 give 0.
-        If aler = 1 Then
+        ' any other mix scores 0. For example, sticks 0,1,1,1 give BackCount=1 and a score of 2,
+        ' while 0,0,1,1 give 0.
+        If BackCount = 1 Then
             hlpscore = 2
-        ElseIf aler = 4 Then
+        ElseIf BackCount = 4 Then
             hlpscore = 8
-        ElseIf imghulp = 4 Then
+        ElseIf FrontCount = 4 Then
             hlpscore = 12
         Else
             hlpscore = 0
@@ -220,10 +219,7 @@ Public Class Restoregame
         ' GetHalfScorePossibilities is called.
         If RemainingScore <> -1 Then
             If RemainingScore = hlpscore Then    'we are at the beginning of a move-selection
-                ' lbl_score was just set from hlpscore, so this converts the same number back from
-                ' text.
-                hlpremaining = MainFrm.lbl_score.Text
-                GetPossibleMoves(hlpremaining)
+                GetPossibleMoves(hlpscore)
             Else
                 GetHalfScorePossibilities()
             End If
