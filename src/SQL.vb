@@ -587,7 +587,6 @@ Module SQL
     Public Function WritePawns(ByRef ID As Integer) As Boolean
         WritePawns = False
 
-        Dim LanceNoDrop As Boolean
         Dim MyDestination1 As String = ""
         Dim MyDestination2 As String = ""
 
@@ -601,11 +600,6 @@ Module SQL
             "VALUES ("
 
             For Inx As Integer = 0 To Pawns.Length - 1
-                If Pawns(Inx).CanMove = True Then
-                    LanceNoDrop = True
-                Else
-                    LanceNoDrop = False
-                End If
                 ' A Nothing destination is stored as "", which Get_Pawns turns back into Nothing.
                 If Pawns(Inx).Destination1 IsNot Nothing Then MyDestination1 = Pawns(Inx).Destination1.Name Else MyDestination1 = ""
                 If Pawns(Inx).Destination2 IsNot Nothing Then MyDestination2 = Pawns(Inx).Destination2.Name Else MyDestination2 = ""
@@ -617,7 +611,7 @@ Module SQL
                     Pawns(Inx).MyCurrentLocation.Name & "','" & _
                     Pawns(Inx).MyBaseLocation.Name & "','" & _
                     Pawns(Inx).MyColor & "'," & _
-                    LanceNoDrop & ",'" & _
+                    Pawns(Inx).CanMove & ",'" & _
                     MyDestination1 & "','" & _
                     MyDestination2 & "');"
 
