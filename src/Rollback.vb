@@ -287,7 +287,7 @@ Public Class Rollback
         'settings
         RebuildMoveCounts()
         If MoveHistory IsNot Nothing Then
-            MoveHistoryINX = CInt(MoveHistory.Length - 1)
+            MoveHistoryInx = MoveHistory.Length - 1
         End If
 
         ' The list is not rebuilt after a rollback, so the button is disabled to stop a second
