@@ -17,13 +17,13 @@ Public Class ChoosePlayers
         chk_option.Checked = Rule8
 
         'spelers type
-        If PlayerSequence(0).MyTypeOfPlayer = "Human Opponent" Then
+        If PlayerSequence(0).MyTypeOfPlayer = HumanOpponent Then
             ' Any type other than "Human Opponent" selects index 1, the computer entry.
             cmb_gold.SelectedIndex = 0
         Else
             cmb_gold.SelectedIndex = 1
         End If
-        If PlayerSequence(1).MyTypeOfPlayer = "Human Opponent" Then
+        If PlayerSequence(1).MyTypeOfPlayer = HumanOpponent Then
             cmb_silver.SelectedIndex = 0
         Else
             cmb_silver.SelectedIndex = 1

@@ -82,7 +82,7 @@ Module MainMod
             ' After 10 such casts in a row, a human current player is asked about a draw, while a
             ' computer current player ends the game as a draw at once.
             If AantalSubsequentZeroPossibleMoves = 10 Then
-                If PlayerSequence(CurrentPlayer).MyTypeOfPlayer = "Human Opponent" Then
+                If PlayerSequence(CurrentPlayer).MyTypeOfPlayer = HumanOpponent Then
                     'User asks to end the draw
                     tekst = "No player could move several times in a row. Call it a Draw?"
                     Result = MsgBox(tekst, MsgBoxStyle.YesNo, "Tablan asks:")
@@ -162,7 +162,7 @@ Module MainMod
         Else
             ' Any other player type starts no action, and the turn waits.
             Select Case PlayerSequence(CurrentPlayer).MyTypeOfPlayer
-                Case "Human Opponent"
+                Case HumanOpponent
                     'Move can be done by this player
                     'Wait for it
                     '------------------------
@@ -173,7 +173,7 @@ Module MainMod
                     Info(PlayerSequence(CurrentPlayer).myAlias & " please make your move.")
                     MainFrm.move_options.Enabled = True
                     MainFrm.move_options.Image = Graphics.pb_moves_enabled.Image
-                Case "Computer Opponent"
+                Case ComputerOpponent
                     '------------------------
                     'Possible returncodes are
                     '1                     Computer makes the best move
@@ -536,7 +536,7 @@ Module MainMod
 
         ' The computer's cast starts from within this call. The lines below run only after that
         ' cast has been processed.
-        If GameStage = "Running" And PlayerSequence(CurrentPlayer).MyTypeOfPlayer = "Computer Opponent" Then
+        If GameStage = "Running" And PlayerSequence(CurrentPlayer).MyTypeOfPlayer = ComputerOpponent Then
             MainFrm.btn_cast_Click(Nothing, Nothing)
         End If
 
@@ -1377,9 +1377,9 @@ NextOccurrence:
                     RemainingScore = -1     'Reset
 
                     Select Case PlayerSequence(CurrentPlayer).MyTypeOfPlayer
-                        Case "Human Opponent"
+                        Case HumanOpponent
                             Info("Same player shoots again, " & PlayerSequence(CurrentPlayer).myAlias & " please cast the sticks.")
-                        Case "Computer Opponent"
+                        Case ComputerOpponent
                             Info("Same player shoots again " & PlayerSequence(CurrentPlayer).myAlias & " casts the sticks.")
                             ' The computer's next cast starts from within this call, before this
                             ' sub returns.
@@ -1398,9 +1398,9 @@ NextOccurrence:
                     Else
 
                         Select Case PlayerSequence(CurrentPlayer).MyTypeOfPlayer
-                            Case "Human Opponent"
+                            Case HumanOpponent
                                 Info(PlayerSequence(CurrentPlayer).myAlias & " make your second move.")
-                            Case "Computer Opponent"
+                            Case ComputerOpponent
                                 Info(PlayerSequence(CurrentPlayer).myAlias & " makes a second move.")
                                 ComputerDoBestMove()
                         End Select

@@ -242,7 +242,7 @@ Public Class Restoregame
         UserBreaksOffGame = False
         FirstMoveMade = True
         MainFrm.StopGame.Enabled = True
-        If GameStage = "Running" And PlayerSequence(CurrentPlayer).MyTypeOfPlayer = "Computer Opponent" Then
+        If GameStage = "Running" And PlayerSequence(CurrentPlayer).MyTypeOfPlayer = ComputerOpponent Then
             Application.DoEvents()
             ComputerDoBestMove()
         End If

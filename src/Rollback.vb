@@ -325,13 +325,13 @@ Public Class Rollback
         Waiting4Selection = True
 
         Select Case PlayerSequence(CurrentPlayer).MyTypeOfPlayer
-            Case "Human Opponent"
+            Case HumanOpponent
                 MainFrm.move_options.Enabled = True
                 MainFrm.move_options.Image = Graphics.pb_moves_enabled.Image
                 MainFrm.lbl_status.Items("status").Text = PlayerSequence(CurrentPlayer).myAlias & " make your move."
 
             ' The computer moves at once, while this dialog is still open.
-            Case "Computer Opponent"
+            Case ComputerOpponent
                 Call ComputerDoBestMove()
         End Select
         If Debugrun Then WriteLog("Rollback gives turn back to " & PlayerSequence(CurrentPlayer).myAlias)

@@ -13,13 +13,13 @@ Public Class Settings
         chk_option.Checked = Init.Rule8
 
         ' Any player type other than exactly "Human Opponent" is shown as a computer player.
-        If Init.PlayerSequence(0).MyTypeOfPlayer = "Human Opponent" Then
+        If Init.PlayerSequence(0).MyTypeOfPlayer = Init.HumanOpponent Then
             cmb_gold.SelectedIndex = 0
         Else
             cmb_gold.SelectedIndex = 1
         End If
 
-        If Init.PlayerSequence(1).MyTypeOfPlayer = "Human Opponent" Then
+        If Init.PlayerSequence(1).MyTypeOfPlayer = Init.HumanOpponent Then
             cmb_silver.SelectedIndex = 0
         Else
             cmb_silver.SelectedIndex = 1
@@ -61,16 +61,16 @@ Public Class Settings
         ' If nothing is selected (-1), the player type stays unchanged.
         Select Case ind
             Case 0
-                Init.PlayerSequence(0).MyTypeOfPlayer = "Human Opponent"
+                Init.PlayerSequence(0).MyTypeOfPlayer = Init.HumanOpponent
             Case 1
-                Init.PlayerSequence(0).MyTypeOfPlayer = "Computer Opponent"
+                Init.PlayerSequence(0).MyTypeOfPlayer = Init.ComputerOpponent
         End Select
 
         Select Case cmb_silver.SelectedIndex
             Case 0
-                Init.PlayerSequence(1).MyTypeOfPlayer = "Human Opponent"
+                Init.PlayerSequence(1).MyTypeOfPlayer = Init.HumanOpponent
             Case 1
-                Init.PlayerSequence(1).MyTypeOfPlayer = "Computer Opponent"
+                Init.PlayerSequence(1).MyTypeOfPlayer = Init.ComputerOpponent
         End Select
 
         Init.PlayerSequence(0).myAlias = txt_alias_player1.Text
