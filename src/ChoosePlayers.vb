@@ -17,21 +17,21 @@ Public Class ChoosePlayers
         chk_option.Checked = Rule8
 
         'spelers type
-        If PlayerSequence(0).MyTypeOfPlayer = HumanOpponent Then
+        If PlayerSequence(Player.Gold).MyTypeOfPlayer = HumanOpponent Then
             ' Any type other than "Human Opponent" selects index 1, the computer entry.
             cmb_gold.SelectedIndex = 0
         Else
             cmb_gold.SelectedIndex = 1
         End If
-        If PlayerSequence(1).MyTypeOfPlayer = HumanOpponent Then
+        If PlayerSequence(Player.Silver).MyTypeOfPlayer = HumanOpponent Then
             cmb_silver.SelectedIndex = 0
         Else
             cmb_silver.SelectedIndex = 1
         End If
 
         'spelers names
-        txt_alias_player1.Text = PlayerSequence(0).myAlias
-        txt_alias_player2.Text = PlayerSequence(1).myAlias
+        txt_alias_player1.Text = PlayerSequence(Player.Gold).myAlias
+        txt_alias_player2.Text = PlayerSequence(Player.Silver).myAlias
 
     End Sub
 
@@ -42,12 +42,12 @@ Public Class ChoosePlayers
 
     Private Sub btn_ok_Click(sender As Object, e As EventArgs) Handles btn_ok.Click
         'spelers names
-        PlayerSequence(0).myAlias = txt_alias_player1.Text
+        PlayerSequence(Player.Gold).myAlias = txt_alias_player1.Text
         ' The combo text is stored, so it must match the "Human Opponent" string compared when
         ' loading.
-        PlayerSequence(0).MyTypeOfPlayer = cmb_gold.Text
-        PlayerSequence(1).myAlias = txt_alias_player2.Text
-        PlayerSequence(1).MyTypeOfPlayer = cmb_silver.Text
+        PlayerSequence(Player.Gold).MyTypeOfPlayer = cmb_gold.Text
+        PlayerSequence(Player.Silver).myAlias = txt_alias_player2.Text
+        PlayerSequence(Player.Silver).MyTypeOfPlayer = cmb_silver.Text
 
 
         Me.Close()

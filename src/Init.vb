@@ -226,12 +226,12 @@ Module Init
     End Sub
 
     Public Sub Initplayers()
-        PlayerSequence(0).myAlias = "Gold"
-        PlayerSequence(0).MyTypeOfPlayer = HumanOpponent
-        PlayerSequence(0).myColor = "Gold"
-        PlayerSequence(1).myAlias = "Silver"
-        PlayerSequence(1).MyTypeOfPlayer = HumanOpponent
-        PlayerSequence(1).myColor = "Silver"
+        PlayerSequence(Player.Gold).myAlias = "Gold"
+        PlayerSequence(Player.Gold).MyTypeOfPlayer = HumanOpponent
+        PlayerSequence(Player.Gold).myColor = "Gold"
+        PlayerSequence(Player.Silver).myAlias = "Silver"
+        PlayerSequence(Player.Silver).MyTypeOfPlayer = HumanOpponent
+        PlayerSequence(Player.Silver).myColor = "Silver"
     End Sub
 
     ''' <summary>

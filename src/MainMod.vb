@@ -327,11 +327,11 @@ Module MainMod
                     ' PlayerSequence(0) is always named for Gold and PlayerSequence(1) for Silver,
                     ' so that ordering is assumed. For example, Gold with 3 landed and Silver with
                     ' 2 gives a Gold win by 1.
-                    msg = msg & PlayerSequence(0).myAlias & " has landed " & (Gold_Count - Silver_Count).ToString
+                    msg = msg & PlayerSequence(Player.Gold).myAlias & " has landed " & (Gold_Count - Silver_Count).ToString
                     msg = msg & " piece(s) more and wins the game."
                     MainFrm.pctCurrPlayer.Image = Graphics.pb_gold.Image
                 Else
-                    msg = msg & PlayerSequence(1).myAlias & " has landed " & (Silver_Count - Gold_Count).ToString
+                    msg = msg & PlayerSequence(Player.Silver).myAlias & " has landed " & (Silver_Count - Gold_Count).ToString
                     msg = msg & " piece(s) more and wins the game."
                     MainFrm.pctCurrPlayer.Image = Graphics.pb_silver.Image
                 End If
@@ -352,11 +352,11 @@ Module MainMod
                     MainFrm.pctCurrPlayer.Image = Graphics.pb_grey.Image
                 Else
                     If Gold_Count > Silver_Count Then
-                        msg = PlayerSequence(CurrentPlayer).myAlias & " finished the game. " & PlayerSequence(0).myAlias & " has landed " & (Gold_Count - Silver_Count).ToString
+                        msg = PlayerSequence(CurrentPlayer).myAlias & " finished the game. " & PlayerSequence(Player.Gold).myAlias & " has landed " & (Gold_Count - Silver_Count).ToString
                         msg = msg & " piece(s) more and wins the game."
                         MainFrm.pctCurrPlayer.Image = Graphics.pb_gold.Image
                     Else
-                        msg = PlayerSequence(CurrentPlayer).myAlias & " finished the game. " & PlayerSequence(1).myAlias & " has landed " & (Silver_Count - Gold_Count).ToString
+                        msg = PlayerSequence(CurrentPlayer).myAlias & " finished the game. " & PlayerSequence(Player.Silver).myAlias & " has landed " & (Silver_Count - Gold_Count).ToString
                         msg = msg & " piece(s) more and wins the game."
                         MainFrm.pctCurrPlayer.Image = Graphics.pb_silver.Image
                     End If

@@ -13,20 +13,20 @@ Public Class Settings
         chk_option.Checked = Init.Rule8
 
         ' Any player type other than exactly "Human Opponent" is shown as a computer player.
-        If Init.PlayerSequence(0).MyTypeOfPlayer = Init.HumanOpponent Then
+        If Init.PlayerSequence(Init.Player.Gold).MyTypeOfPlayer = Init.HumanOpponent Then
             cmb_gold.SelectedIndex = 0
         Else
             cmb_gold.SelectedIndex = 1
         End If
 
-        If Init.PlayerSequence(1).MyTypeOfPlayer = Init.HumanOpponent Then
+        If Init.PlayerSequence(Init.Player.Silver).MyTypeOfPlayer = Init.HumanOpponent Then
             cmb_silver.SelectedIndex = 0
         Else
             cmb_silver.SelectedIndex = 1
         End If
 
-        txt_alias_player1.Text = Init.PlayerSequence(0).myAlias
-        txt_alias_player2.Text = Init.PlayerSequence(1).myAlias
+        txt_alias_player1.Text = Init.PlayerSequence(Init.Player.Gold).myAlias
+        txt_alias_player2.Text = Init.PlayerSequence(Init.Player.Silver).myAlias
     End Sub
 
 
@@ -61,20 +61,20 @@ Public Class Settings
         ' If nothing is selected (-1), the player type stays unchanged.
         Select Case ind
             Case 0
-                Init.PlayerSequence(0).MyTypeOfPlayer = Init.HumanOpponent
+                Init.PlayerSequence(Init.Player.Gold).MyTypeOfPlayer = Init.HumanOpponent
             Case 1
-                Init.PlayerSequence(0).MyTypeOfPlayer = Init.ComputerOpponent
+                Init.PlayerSequence(Init.Player.Gold).MyTypeOfPlayer = Init.ComputerOpponent
         End Select
 
         Select Case cmb_silver.SelectedIndex
             Case 0
-                Init.PlayerSequence(1).MyTypeOfPlayer = Init.HumanOpponent
+                Init.PlayerSequence(Init.Player.Silver).MyTypeOfPlayer = Init.HumanOpponent
             Case 1
-                Init.PlayerSequence(1).MyTypeOfPlayer = Init.ComputerOpponent
+                Init.PlayerSequence(Init.Player.Silver).MyTypeOfPlayer = Init.ComputerOpponent
         End Select
 
-        Init.PlayerSequence(0).myAlias = txt_alias_player1.Text
-        Init.PlayerSequence(1).myAlias = txt_alias_player2.Text
+        Init.PlayerSequence(Init.Player.Gold).myAlias = txt_alias_player1.Text
+        Init.PlayerSequence(Init.Player.Silver).myAlias = txt_alias_player2.Text
 
         ' Moves are recomputed only while a game runs and a remaining score exists (-1 means
         ' none). CInt throws if the score label is not numeric.
