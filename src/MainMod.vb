@@ -324,9 +324,8 @@ Module MainMod
                 MainFrm.pctCurrPlayer.Image = Graphics.pb_grey.Image
             Else
                 If Gold_Count > Silver_Count Then
-                    ' PlayerSequence(0) is always named for Gold and PlayerSequence(1) for Silver,
-                    ' so that ordering is assumed. For example, Gold with 3 landed and Silver with
-                    ' 2 gives a Gold win by 1.
+                    ' Initplayers always puts Gold at Player.Gold and Silver at Player.Silver. For
+                    ' example, Gold with 3 landed and Silver with 2 gives a Gold win by 1.
                     msg = msg & PlayerSequence(Player.Gold).myAlias & " has landed " & (Gold_Count - Silver_Count).ToString
                     msg = msg & " piece(s) more and wins the game."
                     MainFrm.pctCurrPlayer.Image = Graphics.pb_gold.Image
